@@ -1,0 +1,538 @@
+Imports GarsaNor
+Imports GarsaNor.Funciones
+Imports System.IO
+
+Module aplicacion
+
+    Sub aargus()
+
+        Dim args As String() = Environment.GetCommandLineArgs()
+        If args.Length > 1 Then
+
+            Dim ase As String = ""
+
+            ' Index 0 is the executable path. The rest is rejoined with spaces, so a file path
+            ' that the shell split at its spaces becomes whole again.
+            For i As Integer = 0 To args.Length - 1
+                If i = 0 Then Continue For
+                ase += args(i) & " "
+            Next
+
+            ase = Trim(ase)
+            ' If the joined text names an existing file, it is imported. Any other text is treated
+            ' as one or more commands.
+            If File.Exists(ase) Then
+                Dim info As New FileInfo(ase)
+                ' The extension is compared in lowercase and without its dot. Only "xml" gets
+                ' loaded, and every other extension ends argument handling.
+                Dim ext = info.Extension.Replace(".", "").ToLower
+                Select Case ext
+                    Case "nibiruUP"
+                    Case "xml"
+                        CargarArchivo(info.FullName)
+
+                    Case Else
+                        Exit Sub
+                End Select
+            Else
+                ' Several commands can be chained with '#', as in "actualizar#tick 15". Each piece
+                ' must match exactly, so spaces around '#' keep it from matching.
+                If ase.Contains("#") Then
+                    For Each bk As String In ase.Split("#"c)
+
+                        ejecutarComando(bk.ToLower)
+
+                    Next
+                Else
+                    ejecutarComando(ase.ToLower)
+                End If
+            End If
+
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Matching is exact on lowercase text. Unknown commands are silently ignored.
+    ''' </summary>
+    Private Sub ejecutarComando(ByVal cmd As String)
+        Select Case cmd
+            Case "exportar dominios"
+                ExportarDominios()
+            Case "iprenew"
+                renovarIpLocal()
+
+            Case "copiar ip"
+                CopiarIP()
+            Case "actualizar"
+                Actualizar()
+
+            Case "detener"
+                My.Application.Temporizador.Detener()
+
+            Case "tick 60"
+                CambiarTiempo(60)
+
+            Case "tick 30"
+                CambiarTiempo(30)
+
+            Case "tick 15"
+                CambiarTiempo(15)
+
+            Case "tick 5"
+                CambiarTiempo(5)
+
+            Case "cerrar"
+                Salir()
+        End Select
+    End Sub
+
+    Public Sub asociarextension()
+        Dim input As String = ".DonDNSNET" 'el nombre de la extension
+        ' This strips the leading dot, giving "DonDNSNET". That is the same key name the open
+        ' command is written under below, which links the extension to it.
+        Dim descripcion As String = input.Substring(1, input.Length - 1)
+        'removemos la extension si la hay
+        Try
+            ' Any earlier registration is removed first so no stale values remain. A missing key
+            ' or a failed delete is ignored.
+            My.Computer.Registry.ClassesRoot.DeleteSubKeyTree(input)
+        Catch ex As Exception
+        End Try
+
+        'creamos la extension
+        My.Computer.Registry.ClassesRoot.CreateSubKey(input).SetValue("", descripcion, _
+        Microsoft.Win32.RegistryValueKind.String)
+
+        'creamos la descripcion e icono asociado y guardamos los cambios
+        My.Computer.Registry.ClassesRoot.CreateSubKey("DonDNSNET\shell\open\command").SetValue("", My.Application.Info.DirectoryPath & _
+        "\" & My.Application.Info.AssemblyName & ".exe ""%1"" ", Microsoft.Win32.RegistryValueKind.String)
+
+    End Sub
+
+    Public Sub Cargar()
+        AddHandler My.Application.nfi.DoubleClick, AddressOf Maximizar
+        AddHandler My.Application.Temporizador.Actualizado, AddressOf HostsActualizados
+        My.Application.nfi.BalloonTipIcon = ToolTipIcon.None
+        My.Application.nfi.Text = "NortaRa.NET"
+
+        My.Application.nfi.Icon = Welronor.Recursos.ObtenerIcono()
+        AddHandler My.Application.nfi.MouseDown, AddressOf Mostrarinfo
+
+        ' Data and config must load before the menu is built, because the menu reads cfg.Idioma.
+        ' Command-line actions run last so they act on the loaded domains, keys and timer.
+        CargarDatos()
+        CargarConfig()
+
+        My.Application.nfi.ContextMenuStrip = menuico()
+
+        aargus()
+        asociarextension()
+
+    End Sub
+
+    Public Sub Salir()
+
+        ' Everything is saved and the tray icon hidden before End, because End stops the process
+        ' at once.
+        My.Application.cfg.Posicion = Form1.Location
+        GuardarConfig()
+        GuardarDatos()
+
+        My.Application.nfi.Visible = False
+        End
+    End Sub
+
+    Public Sub GuardarDatos()
+        My.Application.MisClaves.Guardar(My.Application.midir & "\claves.xml")
+        My.Application.MisDominios.Guardar(My.Application.midir & "\dominios.xml")
+    End Sub
+
+    Public Sub GuardarConfig()
+        My.Application.cfg.Guardar(My.Application.midir & "\config.xml")
+    End Sub
+
+    Public Sub CargarDatos()
+        My.Application.MisDominios = New Objetos.AlmacenDominios(My.Application.midir & "\dominios.xml")
+        My.Application.MisClaves = New GarsaNor.Objetos.AlmacenClaves(My.Application.midir & "\claves.xml")
+    End Sub
+
+    Public Sub CargarConfig()
+        My.Application.cfg = New Config.Configuracion(My.Application.midir & "\config.xml")
+
+        If Not My.Application.cfg.IniciarMinimizado Then
+            Maximizar()
+        Else
+            Minimizar()
+        End If
+
+        'si hay que actualizar al iniciar
+        If My.Application.cfg.ActualizarAlIniciar Then
+            ' A startup update runs before the timer is set up from the stored interval.
+            Actualizar()
+        End If
+
+        CambiarTiempo(My.Application.cfg.TiempoActualizacion)
+
+        ' (0,0) counts as "no saved position", so a window saved exactly at the top-left corner
+        ' opens centered instead.
+        If My.Application.cfg.Posicion <> New Point(0, 0) Then
+            Form1.StartPosition = FormStartPosition.Manual
+            Form1.Location = My.Application.cfg.Posicion
+        Else
+            Form1.StartPosition = FormStartPosition.CenterScreen
+        End If
+
+
+        Console.WriteLine(My.Application.Temporizador.EnMarcha.ToString)
+    End Sub
+
+    Public Sub Mostrarinfo(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        ' Only the middle mouse button shows the summary balloon.
+        If e.Button = System.Windows.Forms.MouseButtons.Middle Then
+            Dim cuentat As Integer = 0
+            For Each entr As Objetos.Dominio In My.Application.MisDominios
+                If entr.Habilitado Then
+                    cuentat += 1
+                End If
+            Next
+
+            Dim idio As String = My.Application.cfg.Idioma
+            Dim fij As Cultura.Frases = MisFrases.Form1()
+            ' With 3 enabled domains this gives "3" followed by the "domshab" phrase. With none,
+            ' it uses "sindomsact".
+            Dim bloqueinfo As String = IIf(cuentat <= 0, fij.Obtener("sindomsact", idio), cuentat & fij.Obtener("domshab", idio)) & vbNewLine
+            ' An interval of 0 selects the "desact" phrase. The interval is passed as {1} for
+            ' phrases that use it.
+            Dim bloqueactu As String = String.Format("{0}" & IIf(My.Application.cfg.TiempoActualizacion > 0, fij.Obtener("everymins", idio), fij.Obtener("desact", idio)), fij.Obtener("aact", idio), My.Application.cfg.TiempoActualizacion)
+            Dim textomensaje As String = IIf(String.IsNullOrEmpty(My.Application.cfg.UltimaActualizacionDeHosts), "", fij.Obtener("lastupdt", idio) + My.Application.cfg.UltimaActualizacionDeHosts & vbNewLine) & bloqueinfo & bloqueactu
+            MostrarMensaje(textomensaje, "NortaRa.NET", ToolTipIcon.Info, 5000)
+            fij = Nothing
+        End If
+    End Sub
+
+    Public Sub MostrarMensaje(ByVal texto As String, ByVal titulo As String, Optional ByVal icono As System.Windows.Forms.ToolTipIcon = ToolTipIcon.None, Optional ByVal tiempo As Integer = 3000)
+        With My.Application.nfi
+            .Visible = True
+            .BalloonTipIcon = icono
+            .BalloonTipText = texto
+            .BalloonTipTitle = titulo
+            ' While the window is shown, the tray icon appears only for the balloon and is hidden
+            ' again when the balloon closes or is clicked. While minimized, the icon must stay, so
+            ' the handlers are removed.
+            If Not My.Application.minimizado Then
+                AddHandler My.Application.nfi.BalloonTipClosed, AddressOf mensajeoff
+                AddHandler My.Application.nfi.BalloonTipClicked, AddressOf mensajeoff
+            Else
+                RemoveHandler My.Application.nfi.BalloonTipClicked, AddressOf mensajeoff
+                RemoveHandler My.Application.nfi.BalloonTipClosed, AddressOf mensajeoff
+            End If
+            .ShowBalloonTip(tiempo)
+
+        End With
+    End Sub
+
+    Public Sub mensajeoff()
+        If Not My.Application.minimizado Then
+            My.Application.nfi.Visible = False
+        End If
+    End Sub
+
+    Public Function menuico() As ContextMenuStrip
+        Dim micontextmnu As New ContextMenuStrip
+        Dim accion1 As New ToolStripMenuItem
+        Dim separador1 As New ToolStripSeparator
+        Dim accion2 As New ToolStripMenuItem
+        Dim accion3 As New ToolStripMenuItem
+        Dim separador2 As New ToolStripSeparator
+        Dim accion4 As New ToolStripMenuItem
+        Dim accion5 As New ToolStripMenuItem
+        Dim idicon As String = My.Application.cfg.Idioma
+        Dim fici As Cultura.Frases = MisFrases.icono()
+        ' Menu order: update, show, separator, documentation, copy IP, separator, exit.
+        micontextmnu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {accion5, accion1, separador1, accion2, accion3, separador2, accion4})
+        micontextmnu.Name = "ContextMenuStrip1"
+        micontextmnu.Size = New System.Drawing.Size(165, 104)
+
+        accion1.Name = "MostrarToolStripMenuItem"
+        accion1.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Up), System.Windows.Forms.Keys)
+        accion1.Size = New System.Drawing.Size(164, 22)
+        accion1.Text = fici.Obtener("MostrarToolStripMenuItem", idicon)
+        accion5.Name = "MostrarToolStripMenuItem"
+        accion5.ShortcutKeys = System.Windows.Forms.Keys.F5
+        accion5.Size = New System.Drawing.Size(164, 22)
+        accion5.Text = fici.Obtener("ActualizarDominiosToolStripMenuItem", idicon)
+
+        separador1.Name = "ToolStripSeparator2"
+        separador1.Size = New System.Drawing.Size(161, 6)
+
+        accion2.Name = "DocumentaciónToolStripMenuItem1"
+        accion2.ShortcutKeys = System.Windows.Forms.Keys.F1
+        accion2.Size = New System.Drawing.Size(164, 22)
+        accion2.Text = fici.Obtener("DocumentaciónToolStripMenuItem1", idicon)
+
+        accion3.Name = "CopiarIPToolStripMenuItem"
+        accion3.Size = New System.Drawing.Size(164, 22)
+        accion3.Text = fici.Obtener("CopiarIPToolStripMenuItem", idicon)
+
+        separador2.Name = "ToolStripSeparator3"
+        separador2.Size = New System.Drawing.Size(161, 6)
+        accion4.Name = "SalirToolStripMenuItem1"
+        accion4.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
+        accion4.Size = New System.Drawing.Size(164, 22)
+        accion4.Text = fici.Obtener("SalirToolStripMenuItem1", idicon)
+        fici = Nothing
+        AddHandler accion5.Click, AddressOf Actualizar
+        AddHandler accion4.Click, AddressOf Salir
+        AddHandler accion1.Click, AddressOf Maximizar
+        AddHandler accion3.Click, AddressOf CopiarIP
+        AddHandler accion2.Click, AddressOf Documentacion
+
+        Return micontextmnu
+    End Function
+
+    Public Sub HostsActualizados()
+        Dim fij As Cultura.Frases = MisFrases.Form1()
+        Dim idi As String = My.Application.cfg.Idioma
+        MostrarMensaje(fij.Obtener("allhostup", idi), fij.Obtener("domsactu", idi))
+        Form1.Label1.Text = fij.Obtener("lastupdt", idi) & DateTime.Now.ToString
+        fij = Nothing
+        ' The time is stored as text in the current culture's format. Config is saved right away
+        ' so it survives a crash.
+        My.Application.cfg.UltimaActualizacionDeHosts = DateTime.Now.ToString
+        GuardarConfig()
+    End Sub
+
+
+    Public Sub HostActualizado(ByVal host As String, ByVal ok As Boolean, ByVal mensaje As String)
+        If Not ok Then
+            Dim idi As String = My.Application.cfg.Idioma
+            Dim fij As Cultura.Frases = MisFrases.Form1()
+            ' In the "noupdt" phrase, {0} becomes a line break and {1} the error text. In the
+            ' title, {0} is the host.
+            MostrarMensaje(fij.Obtener("noupdt", idi).Replace("{1}", mensaje).Replace("{0}", vbNewLine), fij.Obtener("noupdtit", idi).Replace("{0}", host))
+            fij = Nothing
+        End If
+    End Sub
+
+    Public Sub Minimizar()
+        My.Application.minimizado = True
+        My.Application.nfi.Visible = True
+        ' This checks the backing field so it doesn't create a form only to dispose it. The
+        ' location is saved first because disposing the form loses it.
+        If My.Forms.m_Form1 IsNot Nothing Then
+            My.Application.cfg.Posicion = Form1.Location
+            Form1.Dispose()
+        End If
+        GuardarConfig()
+        ' The process runs at idle priority while it sits in the tray, and Maximizar restores
+        ' Normal.
+        Process.GetCurrentProcess.PriorityClass = ProcessPriorityClass.Idle
+
+    End Sub
+
+    Public Sub Maximizar()
+        Process.GetCurrentProcess.PriorityClass = ProcessPriorityClass.Normal
+        My.Application.minimizado = False
+        My.Application.nfi.Visible = False
+        Form1.StartPosition = FormStartPosition.Manual
+        Form1.Location = My.Application.cfg.Posicion
+        ' If Form1 was disposed by Minimizar, this uses a new instance.
+        Form1.Show()
+        Form1.TopMost = True
+        Form1.Focus()
+    End Sub
+
+    Public Sub IniciarConWIndows(ByVal si As Boolean)
+        Funciones.Acciones.IWindows(My.Application.Info.AssemblyName, si)
+
+    End Sub
+
+    Public Sub CambiarTiempo(ByVal tm As Integer)
+        With My.Application
+            ' Asking for the interval that is already running does nothing. A different interval
+            ' stops the current timer first.
+            If .Temporizador.EnMarcha Then
+                If .cfg.TiempoActualizacion = tm Then
+                    Return
+                Else
+                    .Temporizador.Detener()
+                End If
+            End If
+
+            ' Only 0, 5, 15, 30 and 60 minutes are stored. Any other value is stored as 0.
+            If tm = 0 OrElse tm = 5 OrElse tm = 15 OrElse tm = 30 OrElse tm = 60 Then
+                .cfg.TiempoActualizacion = tm
+            Else
+                .cfg.TiempoActualizacion = 0
+            End If
+            GuardarConfig()
+
+            If tm > 0 Then
+                ' Each start creates a new timer and attaches the handler to that instance.
+                .Temporizador = New ntemp
+                AddHandler .Temporizador.Actualizado, AddressOf HostsActualizados
+                .Temporizador.Comenzar()
+
+            End If
+        End With
+    End Sub
+
+    Public Function ObtenerCredenciales() As Objetos.ApiKey
+        Dim micredencial As New Objetos.ApiKey
+        Dim idio As String = My.Application.cfg.Idioma
+        Dim id As String = InputBox(MisFrases.Form1().Obtener("addkey1", idio), MisFrases.Form1().Obtener("addkey2", idio))
+        Dim key As String = InputBox(MisFrases.Form1().Obtener("addkey3", idio), MisFrases.Form1().Obtener("addkey4", idio), MisFrases.Form1().Obtener("addkey5", idio))
+        micredencial = New Objetos.ApiKey(key, id)
+        Return micredencial
+    End Function
+
+    Public Sub Actualizar()
+        If Not My.Computer.Network.IsAvailable Then
+            Dim idioma = My.Application.cfg.Idioma
+            Dim fij As Cultura.Frases = MisFrases.icono()
+            MostrarMensaje(fij.Obtener("sinconexion", idioma), fij.Obtener("sinconexiont", idioma), ToolTipIcon.Warning, 5000)
+            fij = Nothing
+        Else
+            ' Each enabled domain is updated with the key found by its CredencialesID. Failures
+            ' are reported per host through HostActualizado.
+            For Each dm As Objetos.Dominio In My.Application.MisDominios
+                If dm.Habilitado Then
+                    Dim actua As New GarsaNor.ActualizartHost(dm, My.Application.MisClaves.Obtener(dm.CredencialesID))
+                    AddHandler actua.Actualizado, AddressOf HostActualizado
+                    actua.Actualizar()
+                End If
+            Next
+            ' The "all updated" notice and timestamp are set once after the loop, whatever the
+            ' individual results.
+            HostsActualizados()
+        End If
+    End Sub
+
+    Public Sub Reportar()
+        Process.Start("mailto:soporte@mail.example?subject=nortara")
+    End Sub
+
+    Public Sub Documentacion()
+        Welronor.Ayuda.ayuda(False)
+    End Sub
+
+    Public Sub VerClaves()
+        frmclaves.Show()
+    End Sub
+
+    Public Sub VerDominios()
+        frmdom.Show()
+    End Sub
+
+    Public Sub CopiarIP()
+        ' Only the first entry returned by ObtenerIP is copied.
+        Clipboard.SetText(Funciones.Acciones.ObtenerIP()(0))
+    End Sub
+
+    Public Sub visitardond()
+        Process.Start("http://telvoro.com")
+    End Sub
+
+    Public Sub renovarIpLocal()
+        Dim rn As String = Funciones.Acciones.RenovarIPLocal()
+        MostrarMensaje(rn, MisFrases.Form1().Obtener("iprentit", My.Application.cfg.Idioma), ToolTipIcon.None, 5000)
+    End Sub
+
+    Public Sub ExportarDominios()
+        Dim dominiosvar As String = ""
+        For Each dm As Objetos.Dominio In My.Application.MisDominios
+            ' One host per line, with a line break after the last one too.
+            dominiosvar += dm.Host & vbNewLine
+        Next
+        Dim idio As String = My.Application.cfg.Idioma
+        Dim ar As String = ""
+        Dim save As New SaveFileDialog
+        save.Filter = "TXT|*.txt"
+        save.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
+        save.OverwritePrompt = True
+        save.Title = MisFrases.Form1().Obtener("exportit", idio)
+        Dim bu As DialogResult = save.ShowDialog()
+        ' Either OK or Yes counts as accepting the save.
+        If bu = DialogResult.OK Or bu = DialogResult.Yes Then
+            Dim archw As New StreamWriter(save.FileName)
+            Try
+                archw.Write(dominiosvar)
+            Catch ex As Exception
+                MostrarMensaje("Error :" & ex.Message, MisFrases.Form1().Obtener("exportit", idio), ToolTipIcon.Error)
+            End Try
+            ' The writer is closed whether or not the write failed. A failure is shown as a
+            ' balloon.
+            archw.Close()
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' The file is tried first as config, then as a domain store, then as a key store, and the
+    ''' first one that loads is used. If none load, nothing changes.
+    ''' </summary>
+    Public Sub CargarArchivo(ByVal ruta As String)
+        If File.Exists(ruta) Then
+            Dim acepto As Boolean = True
+            Dim acepto2 As Boolean = True
+            Dim acepto3 As Boolean = True
+            Dim acep As Boolean = True
+            Dim cjuncf As New Config.Configuracion
+            Dim csmj As New Objetos.AlmacenDominios
+            Dim ckoc As New Objetos.AlmacenClaves
+            Try
+                cjuncf = New Config.Configuracion(ruta)
+            Catch ex As Exception
+                acepto = False
+            End Try
+
+            If Not acepto Then
+                Try
+                    csmj = New Objetos.AlmacenDominios(ruta)
+                Catch ex As Exception
+                    acepto2 = False
+                End Try
+
+                If Not acepto2 Then
+                    Try
+                        ckoc = New Objetos.AlmacenClaves(ruta)
+                    Catch ex As Exception
+                        acepto3 = False
+                    End Try
+
+                    If Not acepto3 Then
+                        Exit Sub
+                    End If
+
+                End If
+
+            End If
+
+            If acepto Then
+                ' A config file replaces the current settings.
+                My.Application.cfg.Cargar(ruta)
+            ElseIf acepto2 Then
+                For Each ts As Objetos.Dominio In csmj
+                    ' Only entries not already present are added, so importing the same file twice
+                    ' adds no duplicates. The merged lists reach disk only when GuardarDatos runs,
+                    ' as on exit.
+                    If Not My.Application.MisDominios.Contains(ts) Then
+                        My.Application.MisDominios.Add(ts)
+                    End If
+                Next
+            ElseIf acepto3 Then
+                For Each ts As Objetos.ApiKey In ckoc
+                    If Not My.Application.MisClaves.Contains(ts) Then
+                        My.Application.MisClaves.Add(ts)
+                    End If
+                Next
+            Else
+                Exit Sub
+            End If
+
+        End If
+
+    End Sub
+
+End Module

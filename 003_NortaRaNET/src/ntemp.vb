@@ -1,0 +1,106 @@
+Public Class ntemp
+
+    Public Class Argus
+        Public Dominios As GarsaNor.Objetos.AlmacenDominios
+        Public Claves As GarsaNor.Objetos.AlmacenClaves
+        Public Minutos As Integer
+        Public Sub New()
+        End Sub
+        ''' <summary>
+        ''' The arguments must be the store types, or CType throws InvalidCastException.
+        ''' </summary>
+        Public Sub New(ByVal domis As Object, ByVal keys As Object, Optional ByVal minuts As Integer = 60)
+            Me.Dominios = CType(domis, GarsaNor.Objetos.AlmacenDominios)
+            Me.Claves = CType(keys, GarsaNor.Objetos.AlmacenClaves)
+            Me.Minutos = minuts
+        End Sub
+    End Class
+
+    Public WithEvents bg As New ComponentModel.BackgroundWorker
+    Public Event Actualizado()
+    Public EnMarcha As Boolean
+
+    ''' <summary>
+    ''' The reference is dropped even while the old worker still runs. That worker's completion
+    ''' handler stays attached.
+    ''' </summary>
+    Public Sub Detener()
+        If bg IsNot Nothing Then
+            If bg.IsBusy Then
+                bg.CancelAsync()
+            End If
+            bg = Nothing
+        End If
+        EnMarcha = False
+    End Sub
+
+    Public Sub Comenzar()
+        Detener()
+        If My.Application.cfg.TiempoActualizacion <= 0 Or detente = True Then
+            Exit Sub
+        End If
+        bg = New System.ComponentModel.BackgroundWorker
+        AddHandler bg.RunWorkerCompleted, AddressOf bg_RunWorkerCompleted
+        AddHandler bg.DoWork, AddressOf bg_DoWork
+        bg.WorkerSupportsCancellation = True
+        EnMarcha = True
+        bg.RunWorkerAsync(New ntemp.Argus(My.Application.MisDominios, My.Application.MisClaves, My.Application.cfg.TiempoActualizacion))
+
+    End Sub
+    Public Property detente() As Boolean
+        Get
+            ' With no worker this returns the Boolean default, False.
+            If bg IsNot Nothing Then
+                Return bg.CancellationPending
+            End If
+        End Get
+        Set(ByVal value As Boolean)
+            If value = True And bg IsNot Nothing Then
+                bg.CancelAsync()
+            End If
+        End Set
+    End Property
+    Private Sub bg_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        Dim arg As ntemp.Argus = CType(e.Argument, Argus)
+        Dim aX As System.ComponentModel.BackgroundWorker = sender
+        Dim tiempo As Integer = 30
+        ' Waits 30 s in one-second sleeps so a cancel request is seen within about a second.
+        ' Cancellation is not checked once host updates start.
+        For i As Integer = 0 To tiempo - 1
+            If aX.CancellationPending Then
+                Exit Sub
+            End If
+            System.Threading.Thread.Sleep(1000)
+            Console.WriteLine(i & " / " & tiempo)
+        Next
+
+        ' Hosts are updated one at a time. An exception from any host ends this run, skips the
+        ' rest and reaches the completion handler as e.Error.
+        For Each d In arg.Dominios
+            Console.WriteLine(d.Host & " " & d.Habilitado.ToString)
+            If d.Habilitado Then
+                Dim apikey = arg.Claves.Obtener(d.CredencialesID)
+                Dim act As New GarsaNor.ActualizartHost(d, apikey)
+                act.Actualizar()
+            End If
+        Next
+
+        e.Result = Nothing
+    End Sub
+
+    Private Sub bg_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+        EnMarcha = False
+        ' Hosts are reported as updated only when the run neither failed nor was cancelled.
+        If e.Error IsNot Nothing Or e.Cancelled Then
+        Else
+            aplicacion.HostsActualizados()
+        End If
+        ' Runs after every run, failed ones included, so the cycle repeats until the interval is
+        ' zero or less.
+        If My.Application.cfg.TiempoActualizacion <= 0 Then
+            Detener()
+        Else
+            Comenzar()
+        End If
+    End Sub
+End Class

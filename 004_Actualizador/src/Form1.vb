@@ -1,0 +1,227 @@
+Imports System.ComponentModel
+Public Class Form1
+    Public Cancelar As Boolean = False
+    Private WithEvents bg As New BackgroundWorker
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        bg.WorkerReportsProgress = True
+        If (Not My.Computer.Network.IsAvailable) Then
+            End
+        End If
+        iniciar()
+    End Sub
+    Sub iniciar()
+        Dim actx As actsvc.actmanif = buscar()
+        If actx IsNot Nothing AndAlso actx.Version <> "0.0.0.0" Then
+            Dim info() As String = comandos()
+            Visible = True
+            WindowState = FormWindowState.Normal
+            ShowInTaskbar = True
+            lb_nom.Text = info(0)
+            lb_estado.Text = "Descargando componentes.."
+            'd---- 
+            Label8.Text = info(1)
+            Label3.Text = actx.Version
+            WebBrowser1.DocumentText = actx.Cambios.Replace("-", "<br />")
+            Button1.Enabled = True
+            ProgressBar1.Visible = True
+            ProgressBar1.Value = 0
+            'd---- 
+            bg.RunWorkerAsync(New argus(actx, info))
+        Else
+            End
+        End If
+    End Sub
+    Private Function comandos() As String()
+        '0=nombre a buscar      >cmd1
+        '1=nombre de carpeta    >cmd2
+        '2=direccion raiz app   >cmd3
+        Dim arg() As String = Environment.GetCommandLineArgs()
+        If arg.Length > 1 Then
+            If arg(1).Contains("#") Then
+                Dim cmds As String = ""
+                For i As Integer = 0 To arg.Length - 1
+                    If i = 0 Then
+                        Continue For
+                    End If
+                    cmds += arg(i) & " "
+                Next
+                cmds = Trim(cmds)
+                Dim ayudante() As String = cmds.Split("#"c)
+                Return ayudante
+            End If
+        End If
+        Return Nothing
+    End Function
+    Private Function rutaDestino(ByVal raiz As String, ByVal nombre As String) As String
+        Dim baseCompleta As String = IO.Path.GetFullPath(raiz & "\")
+        If Not baseCompleta.EndsWith(IO.Path.DirectorySeparatorChar.ToString()) Then
+            baseCompleta &= IO.Path.DirectorySeparatorChar
+        End If
+        Dim destino As String = IO.Path.GetFullPath(raiz & "\" & nombre)
+        If Not destino.StartsWith(baseCompleta, StringComparison.OrdinalIgnoreCase) Then
+            Return Nothing
+        End If
+        Return destino
+    End Function
+    Public Function buscar(Optional ByVal auto As Boolean = True) As actsvc.actmanif
+        Dim serv As New actsvc.actualizador
+        Dim actual As New actsvc.actmanif
+        actual.Cambios = ""
+        actual.Nombre = ""
+        actual.Version = "0.0.0.0"
+
+        Dim co() As String = comandos()
+        If co IsNot Nothing Then
+            If co(co.Length - 1).Contains("file:") Then
+                Dim pq As New actsvc.Paquete
+                Dim file As String = co(co.Length - 1).Split(New Char() {":"c}, 2)(1)
+                Dim fs As New IO.FileStream(file, IO.FileMode.Open)
+                Dim de As New Xml.Serialization.XmlSerializer(pq.GetType)
+                Try
+                    pq = DirectCast(de.Deserialize(fs), actsvc.Paquete)
+                Catch ex As Exception
+                    Return Nothing
+                End Try
+                fs.Close()
+                Dim p() As Process = Process.GetProcessesByName(pq.Manifiesto.Nombre)
+                If p.Length > 0 Then
+                    For i As Integer = 0 To p.Length - 1
+                        p(i).Kill()
+                    Next
+                End If
+                '---------------------
+                Dim pd As String = co(2) & "\" & co(1)
+                If Not IO.Directory.Exists(pd) Then
+                    IO.Directory.CreateDirectory(pd)
+                End If
+                '-----pasar anterior----
+                Dim dd As New IO.DirectoryInfo(co(2))
+                Dim lisd As IO.FileInfo() = dd.GetFiles("*.*", IO.SearchOption.TopDirectoryOnly)
+                For i As Integer = 0 To lisd.Length - 1
+                    Dim arcd As IO.FileInfo = lisd(i)
+                    Dim stsb() As String = New String() {"NortaRa.NET.exe", "GarsaNor.dll"}
+                    For Each ee As String In stsb
+                        If arcd.Name = ee Then
+                            Dim newp As String = pd & "\" & arcd.Name
+                            If IO.File.Exists(newp) Then
+                                IO.File.Delete(newp)
+                            End If
+                            arcd.MoveTo(newp)
+                        End If
+                    Next
+                Next
+                For Each file1 As actsvc.Archivo In pq.Archivos
+                    Dim doc As Byte() = Convert.FromBase64String(file1.Contenido)
+                    If String.IsNullOrEmpty(file1.Nombre) Or String.IsNullOrEmpty(file1.Contenido) Then
+                        Continue For
+                    End If
+                    Dim destino As String = rutaDestino(co(2), file1.Nombre)
+                    If destino Is Nothing Then
+                        Continue For
+                    End If
+                    Dim des As New IO.FileStream(destino, IO.FileMode.Create)
+                    Try
+                        des.Write(doc, 0, doc.Length)
+                    Catch ex As Exception
+
+                    End Try
+                    des.Close()
+                Next
+                Return Nothing
+            End If
+            '---------
+            actual = serv.Buscar(co(0), co(1))
+        End If
+
+        Return actual
+    End Function
+    '->
+    Private Sub bg_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bg.DoWork
+        Dim serv As New actsvc.actualizador
+        Dim arg As argus = e.Argument
+        Dim pq As actsvc.Paquete = serv.Descargar(arg.m)
+
+        CType(sender, BackgroundWorker).ReportProgress(50)
+        Dim p() As Process = Process.GetProcessesByName(pq.Manifiesto.Nombre)
+        If p.Length > 0 Then
+            For i As Integer = 0 To p.Length - 1
+                p(i).Kill()
+            Next
+        End If
+        CType(sender, BackgroundWorker).ReportProgress(65)
+        '---------------------
+        Dim pd As String = arg.comans(2) & "\" & arg.comans(1)
+        If Not IO.Directory.Exists(pd) Then
+            IO.Directory.CreateDirectory(pd)
+        End If
+        '-----pasar anterior----
+        Dim dd As New IO.DirectoryInfo(arg.comans(2))
+        Dim lisd As IO.FileInfo() = dd.GetFiles("*.*", IO.SearchOption.TopDirectoryOnly)
+        For i As Integer = 0 To lisd.Length - 1
+            Dim arcd As IO.FileInfo = lisd(i)
+            Dim newp As String = pd & "\" & arcd.Name
+            If IO.File.Exists(newp) Then
+                IO.File.Delete(newp)
+            End If
+            arcd.MoveTo(newp)
+        Next
+        CType(sender, BackgroundWorker).ReportProgress(80)
+        For Each file1 As actsvc.Archivo In pq.Archivos
+            Dim doc As Byte() = Convert.FromBase64String(file1.Contenido)
+            If String.IsNullOrEmpty(file1.Nombre) Or String.IsNullOrEmpty(file1.Contenido) Then
+                Continue For
+            End If
+            Dim destino As String = rutaDestino(arg.comans(2), file1.Nombre)
+            If destino Is Nothing Then
+                Continue For
+            End If
+            Dim des As New IO.FileStream(destino, IO.FileMode.Create)
+            Try
+                des.Write(doc, 0, doc.Length)
+            Catch ex As Exception
+            End Try
+            des.Close()
+        Next
+        CType(sender, BackgroundWorker).ReportProgress(100)
+    End Sub
+    Private Sub bg_ProgressChanged(ByVal sender As System.Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bg.ProgressChanged
+        Select Case e.ProgressPercentage
+            Case 50
+                lb_estado.Text = "Deteniendo procesos relacionados.."
+            Case 65
+                lb_estado.Text = "Moviendo versión anterior.."
+            Case 80
+                lb_estado.Text = "Copiando nuevos archivos.."
+            Case 100
+                lb_estado.Text = "Completado"
+        End Select
+        ProgressBar1.Value = e.ProgressPercentage
+    End Sub
+    Private Sub bg_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bg.RunWorkerCompleted
+        Button1.Text = "Salir"
+    End Sub
+    Private Sub LinkLabel3_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
+        Process.Start("http://soporte.example/reportar.aspx?app=actualizador")
+    End Sub
+
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        Process.Start("http://web.example")
+    End Sub
+
+    Private Sub LinkLabel2_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
+        Process.Start("http://proyecto.example")
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If Button1.Text = "Cancelar" Then
+            Cancelar = True
+            Button1.Text = "Salir"
+        ElseIf Button1.Text = "Salir" Then
+            End
+        ElseIf Button1.Text = "Reanudar" Then
+            Cancelar = False
+            iniciar()
+
+        End If
+    End Sub
+End Class
