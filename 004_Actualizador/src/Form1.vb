@@ -72,9 +72,9 @@ Public Class Form1
 
         Dim co() As String = comandos()
         If co IsNot Nothing Then
-            If co(co.Length - 1).Contains("file:") Then
+            If co(co.Length - 2).Contains("file:") Then
                 Dim pq As New actsvc.Paquete
-                Dim file As String = co(co.Length - 1).Split(New Char() {":"c}, 2)(1)
+                Dim file As String = co(co.Length - 2).Split(New Char() {":"c}, 2)(1)
                 Dim fs As New IO.FileStream(file, IO.FileMode.Open)
                 Dim de As New Xml.Serialization.XmlSerializer(pq.GetType)
                 Try

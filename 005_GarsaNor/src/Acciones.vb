@@ -63,7 +63,7 @@ Public Module Acciones
     Public Function ObtenerIP() As String
 
         If My.Computer.Network.IsAvailable Then
-            Dim url As String = "http://automation.whatismyip.com/n09230945.asp"
+            Dim url As String = My.Settings.UrlObtenerIP
             Return Trim(EnviarSolicitud(url))
         Else
             Return "Sin conexión"

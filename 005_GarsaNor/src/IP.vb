@@ -46,7 +46,7 @@
     ''' <remarks></remarks>
     Public Sub Obtener()
         Dim linea As String
-        Dim linkip As String = "http://www.telvoro.com/myip/"
+        Dim linkip As String = My.Settings.TelvoRo_UrlMiIP
 
         Dim myWebClient As New Net.WebClient
         ' Network errors from DownloadString are not caught and reach the caller.

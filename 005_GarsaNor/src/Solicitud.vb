@@ -7,7 +7,11 @@ Public Class Solicitud
     ''' Url de la API que recibe la solicitud del cliente
     ''' </summary>
     ''' <remarks></remarks>
-    Public Const UrlAPI As String = "https://www.telvoro.com/api/xml/dynamicip/"
+    Public Shared ReadOnly Property UrlAPI As String
+        Get
+            Return My.Settings.TelvoRo_UrlAPI
+        End Get
+    End Property
 
     ''' <summary>
     ''' Clave del campo user en POST

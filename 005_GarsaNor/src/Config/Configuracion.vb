@@ -44,10 +44,8 @@ Namespace Config
             Else
                   'Se trata de la version anterior
                 Dim OldConf As New Configuracion2(ruta)
+                ' Copiar keeps the language read from the version 2 file.
                 Copiar(OldConf)
-                ' Idioma is forced to "es" after Copiar, so the language read from the version 2
-                ' file is not kept.
-                Idioma = "es"
                 ' The file is rewritten as version 3, so the next Cargar deserializes it directly.
                 Guardar(ruta)
             End If

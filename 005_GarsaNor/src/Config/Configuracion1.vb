@@ -11,17 +11,17 @@ Namespace Config
     Private ua_ As String
 
     Public Sub Cargar(ruta As String)
-        ' The file is read as Configuracion and copied through IConfig into this instance.
-        Dim cn As New Configuracion
+        ' The file is read as Configuracion1 and copied through IConfig into this instance.
+        Dim cn As New Configuracion1
         If Not File.Exists(ruta) Then
-            cn = Configuracion.Defecto
+            cn = Configuracion1.Defecto
         Else
             Dim fs As New FileStream(ruta, FileMode.Open)
             Dim xmlSerial As XmlSerializer = New XmlSerializer(cn.GetType)
             Try
                 ' On a malformed file cn keeps the freshly constructed instance and its values are
                 ' copied.
-                cn = DirectCast(xmlSerial.Deserialize(fs), Configuracion)
+                cn = DirectCast(xmlSerial.Deserialize(fs), Configuracion1)
             Catch ex As Exception
 
             End Try
@@ -54,10 +54,10 @@ Namespace Config
     End Sub
 
     ''' <summary>
-    ''' Returns a Configuracion. UltimaActualizacionDeHosts is not assigned here.
+    ''' Returns a Configuracion1. UltimaActualizacionDeHosts is not assigned here.
     ''' </summary>
-    Public Shared Function Defecto() As Configuracion
-        Dim c As New Configuracion
+    Public Shared Function Defecto() As Configuracion1
+        Dim c As New Configuracion1
         With c
             .IniciarConWindows = False
             .IniciarMinimizado = False

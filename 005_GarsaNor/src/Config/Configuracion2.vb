@@ -16,7 +16,7 @@ Namespace Config
         ''' <remarks></remarks>
         Public Sub Cargar(ByVal ruta As String)
             ' Cargo becomes True only when the file exists and XmlSerializer rejects it with
-            ' InvalidOperationException. That sends the load to the Configuracion reader below.
+            ' InvalidOperationException. That sends the load to the Configuracion1 reader below.
             Dim Cargo As Boolean = False
 
             Dim obj As New Configuracion2
@@ -44,10 +44,9 @@ Namespace Config
                 Copiar(obj)
             Else
                   'Se trata de la version anterior
-                dim OldConf as new Configuracion(ruta)
+                dim OldConf as new Configuracion1(ruta)
                 Copiar(OldConf)
-                ' Idioma is forced to "es" after Copiar, so the language held by the other file is
-                ' not kept.
+                ' A version 1 file carries no language, so Spanish is used.
                 Idioma = "es"
                 ' The file is rewritten in this class's format, so the next Cargar deserializes it
                 ' directly.

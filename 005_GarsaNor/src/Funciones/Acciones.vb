@@ -73,7 +73,7 @@ Public Module Acciones
     Public Function ObtenerIP() As String()
         If My.Computer.Network.IsAvailable Then
             Dim obip As New IP(True)
-            Return {obip.ip, obip.Country}
+            Return {obip.Direccion, obip.Country}
         Else
             ' With no network the first element is a message, not an IP, and the country is empty.
             Return {"Sin conexión", ""}

@@ -39,6 +39,53 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://welronor.pellania.eu/reportar.asmx")>  _
+        Public ReadOnly Property GarsaNor_reporsvc_reportar() As String
+            Get
+                Return CType(Me("GarsaNor_reporsvc_reportar"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://act.pellania.example/Sync.asmx")>  _
+        Public ReadOnly Property GarsaNor_syncsvc_Sync() As String
+            Get
+                Return CType(Me("GarsaNor_syncsvc_Sync"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.telvoro.com/api/xml/dynamicip/")>  _
+        Public ReadOnly Property TelvoRo_UrlAPI() As String
+            Get
+                Return CType(Me("TelvoRo_UrlAPI"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.telvoro.com/myip/")>  _
+        Public ReadOnly Property TelvoRo_UrlMiIP() As String
+            Get
+                Return CType(Me("TelvoRo_UrlMiIP"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("http://automation.whatismyip.com/n09230945.asp")>  _
+        Public ReadOnly Property UrlObtenerIP() As String
+            Get
+                Return CType(Me("UrlObtenerIP"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

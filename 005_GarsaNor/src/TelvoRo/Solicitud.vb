@@ -3,7 +3,11 @@ Public Class Solicitud
     ''' <summary>
     ''' Endpoint, followed by the field names sent with each request.
     ''' </summary>
-    Public Const UrlAPI As String = "https://www.telvoro.com/api/xml/dynamicip/"
+    Public Shared ReadOnly Property UrlAPI As String
+        Get
+            Return My.Settings.TelvoRo_UrlAPI
+        End Get
+    End Property
 
     'A continuación los campos a enviar
     Public Const user As String = "user"

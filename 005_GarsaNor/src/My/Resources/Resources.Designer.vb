@@ -130,5 +130,24 @@ Namespace My.Resources
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend ReadOnly Property dondnsnet() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("dondnsnet", resourceCulture)
+                Return CType(obj, Byte())
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Icon similar to (Icon).
+        '''</summary>
+        Friend ReadOnly Property nortara1() As System.Drawing.Icon
+            Get
+                Dim obj As Object = ResourceManager.GetObject("nortara1", resourceCulture)
+                Return CType(obj, System.Drawing.Icon)
+            End Get
+        End Property
     End Module
 End Namespace
