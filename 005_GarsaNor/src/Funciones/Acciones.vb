@@ -8,6 +8,8 @@ Public Module Acciones
     Public Sub Reportar(tx As String, usr As String, Optional dond As Boolean = False)
         Dim c As String = "518173"
         If dond Then c = "405452"
+        Dim rep As New reporsvc.reportar
+        rep.Reportar(c, tx, usr, reporsvc.Etema.Herramientas, "")
     End Sub
 
     ''' <summary>

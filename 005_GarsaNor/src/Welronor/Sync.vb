@@ -77,7 +77,7 @@ Public Class Sync
     End Function
 
     Public Shared Function Registrado(usr As String) As Boolean
-
+        Return s.Registrado(usr)
     End Function
     Public Shared Function Registrar(usr As String, email As String, pass As String) As String
         Dim resultado As String = s.Registrar(usr, email, pass)

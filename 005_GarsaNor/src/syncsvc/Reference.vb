@@ -152,6 +152,13 @@ Namespace syncsvc
         End Sub
         
         '''<remarks/>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://act.pellania.example/Sync.asmx/Registrado", RequestNamespace:="http://act.pellania.example/Sync.asmx", ResponseNamespace:="http://act.pellania.example/Sync.asmx", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function Registrado(ByVal usr As String) As Boolean
+            Dim results() As Object = Me.Invoke("Registrado", New Object() {usr})
+            Return CType(results(0),Boolean)
+        End Function
+        
+        '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://act.pellania.example/Sync.asmx/Bajar", RequestNamespace:="http://act.pellania.example/Sync.asmx", ResponseNamespace:="http://act.pellania.example/Sync.asmx", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function Bajar(ByVal usr As String, ByVal pass As String) As SyncPack
             Dim results() As Object = Me.Invoke("Bajar", New Object() {usr, pass})
