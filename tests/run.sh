@@ -3,6 +3,7 @@
 set -u
 cd "$(dirname "$0")/.."
 dotnet build NortaRa.sln -nologo -v q || exit 1
+export PATH="$PATH:/opt/pwsh"
 runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 out=$(mktemp)
 (cd tests/bin/Debug/net48 && MONO_IOMAP=all xvfb-run -a mono "$runner" Tests.dll -noappdomain) 2>&1 | tee "$out"

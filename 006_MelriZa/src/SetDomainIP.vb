@@ -2,15 +2,15 @@ Imports System.Management.Automation
 <System.Management.Automation.Cmdlet(System.Management.Automation.VerbsCommon.Set, "DomainIP")> Public Class SetDomainIP
     Inherits System.Management.Automation.Cmdlet
 
-    Dim dom As Objetos.Dominio
-    Dim api As Objetos.ApiKey
+    Dim dom As GarsaNor.Objetos.Dominio
+    Dim api As GarsaNor.Objetos.ApiKey
     ''' <summary>
     ''' Parameters write straight into dom and api, so ActualizartHost receives exactly the bound
     ''' values.
     ''' </summary>
     Sub New()
-        dom = New Objetos.Dominio()
-        api = New Objetos.ApiKey()
+        dom = New GarsaNor.Objetos.Dominio()
+        api = New GarsaNor.Objetos.ApiKey()
     End Sub
 
     <System.Management.Automation.Parameter()> _
@@ -26,7 +26,7 @@ Imports System.Management.Automation
     <System.Management.Automation.Parameter()> _
     Public Property ApiKey() As String
         Get
-            Return api.a
+            Return api.Clave
         End Get
         Set(ByVal value As String)
             api.CambiarClave(value)
