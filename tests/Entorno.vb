@@ -3,6 +3,8 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Starts the stand-in (stubs/Servicios) in this process on a free port with its own data folder,
 ''' and points the settings of GarsaNor (and of each program given) at it.

@@ -26,7 +26,8 @@ Public Class Form1
             ProgressBar1.Visible = True
             ProgressBar1.Value = 0
             'd---- 
-            bg.RunWorkerAsync(New argus(actx, info))
+            ' Under Mono, Visible = True inside Load raises Load again, which has already started the download.
+            If Not bg.IsBusy Then bg.RunWorkerAsync(New argus(actx, info))
         Else
             End
         End If
