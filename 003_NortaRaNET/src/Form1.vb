@@ -104,7 +104,7 @@ Public Class Form1
         If consincon() Then
             ' ObtenerIP must return at least two elements: index 0 is the IP and index 1 is the
             ' country.
-            Dim miip As String() = Acciones.ObtenerIP()
+            Dim miip As String() = Funciones.Acciones.ObtenerIP()
             Vermiip(miip(0), miip(1))
             aplicacion.Actualizar()
         End If
@@ -245,7 +245,7 @@ Public Class Form1
 
         ' Each language change fetches the IP again. At startup the constructor also fetches it
         ' before calling Cargarfrases, so it is fetched twice.
-        Dim miip As String() = Acciones.ObtenerIP()
+        Dim miip As String() = Funciones.Acciones.ObtenerIP()
         Vermiip(miip(0), miip(1))
 
         Me.Refresh()
@@ -318,7 +318,7 @@ Public Class Form1
         AddHandler Button1.Click, AddressOf ActualizarAhora
 
         'Mostrar IP.
-        Dim miip As String() = Acciones.ObtenerIP()
+        Dim miip As String() = Funciones.Acciones.ObtenerIP()
         Vermiip(miip(0), miip(1))
 
         With My.Application.cfg

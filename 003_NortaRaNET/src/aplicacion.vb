@@ -227,7 +227,12 @@ Module aplicacion
                 RemoveHandler My.Application.nfi.BalloonTipClicked, AddressOf mensajeoff
                 RemoveHandler My.Application.nfi.BalloonTipClosed, AddressOf mensajeoff
             End If
-            .ShowBalloonTip(tiempo)
+            Try
+                .ShowBalloonTip(tiempo)
+            Catch ex As NullReferenceException
+                ' Under Mono the first balloon after mensajeoff hid the icon fails once; the second try shows it.
+                .ShowBalloonTip(tiempo)
+            End Try
 
         End With
     End Sub
@@ -414,7 +419,7 @@ Module aplicacion
     End Sub
 
     Public Sub Documentacion()
-        Welronor.Ayuda.ayuda(False)
+        Ayuda.ayuda()
     End Sub
 
     Public Sub VerClaves()

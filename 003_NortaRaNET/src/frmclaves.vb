@@ -10,7 +10,7 @@ Public Class frmclaves
         Dim li As New ListViewItem
         li.Text = nx.UserName
         ' The sub-item order must match the columns: user name first, then API key.
-        li.SubItems.Add(nx.ApiKey)
+        li.SubItems.Add(nx.Clave)
         ListView1.Items.Add(li)
     End Sub
 
@@ -18,7 +18,7 @@ Public Class frmclaves
     Public Sub Añadir()
         Dim ac As GarsaNor.Objetos.ApiKey = aplicacion.ObtenerCredenciales
         ' An empty user name or key cancels the add, and nothing is stored or saved.
-        If (String.IsNullOrEmpty(ac.UserName) Or String.IsNullOrEmpty(ac.ApiKey)) Then Exit Sub
+        If (String.IsNullOrEmpty(ac.UserName) Or String.IsNullOrEmpty(ac.Clave)) Then Exit Sub
 
         My.Application.MisClaves.Add(ac)
         aplicacion.GuardarDatos()
@@ -38,13 +38,13 @@ Public Class frmclaves
     End Sub
 
     Public Sub Quitar()
-        Dim ls As New List(Of ApiKey)
+        Dim ls As New List(Of Objetos.ApiKey)
         Dim li As ListViewItem
 
         ' Rows map back to stored keys by user name only. If two keys share a user name, each
         ' selected row removes the first stored key with that name.
         For Each li In ListView1.SelectedItems
-            For Each nx As ApiKey In My.Application.MisClaves
+            For Each nx As Objetos.ApiKey In My.Application.MisClaves
                 If nx.UserName = li.Text Then
                     ls.Add(nx)
                     Exit For

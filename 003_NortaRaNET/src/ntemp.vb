@@ -63,8 +63,8 @@ Public Class ntemp
     Private Sub bg_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
         Dim arg As ntemp.Argus = CType(e.Argument, Argus)
         Dim aX As System.ComponentModel.BackgroundWorker = sender
-        Dim tiempo As Integer = 30
-        ' Waits 30 s in one-second sleeps so a cancel request is seen within about a second.
+        Dim tiempo As Integer = arg.Minutos * 60
+        ' Waits the chosen minutes in one-second sleeps so a cancel request is seen within about a second.
         ' Cancellation is not checked once host updates start.
         For i As Integer = 0 To tiempo - 1
             If aX.CancellationPending Then
