@@ -16,6 +16,7 @@ Public Class DonDTests
     <Fact>
     Public Sub ElControlActualizaSuDominio()
         Servicio()
+        HiloDeFormularios()
         Using f As New Form()
             Dim d As New DonD("ana.example.com", "ana", "claveana")
             f.Controls.Add(d)

@@ -45,6 +45,11 @@ Public Module Entorno
         Next
     End Sub
 
+    ''' <summary>Windows Forms completions are posted to this test's own thread, which Application.DoEvents pumps.</summary>
+    Public Sub HiloDeFormularios()
+        SynchronizationContext.SetSynchronizationContext(New Windows.Forms.WindowsFormsSynchronizationContext())
+    End Sub
+
     Public Function Carpeta() As String
         Dim d As String = Path.Combine(Path.GetTempPath(), "nortara-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(d)

@@ -68,6 +68,7 @@ Public Class ntemp
         ' Cancellation is not checked once host updates start.
         For i As Integer = 0 To tiempo - 1
             If aX.CancellationPending Then
+                e.Cancel = True
                 Exit Sub
             End If
             System.Threading.Thread.Sleep(1000)
