@@ -25,7 +25,8 @@ Public Class Form1
 
         ' The setting is in minutes and Interval is in milliseconds, so 15 becomes 15 * 60 * 1000
         ' = 900000.
-        tm.Interval = My.Settings.TiempoActualizacion * 60 * 1000
+        ' An interval of 0 ("No") leaves the timer as it is: Interval must be above 0.
+        If My.Settings.TiempoActualizacion > 0 Then tm.Interval = My.Settings.TiempoActualizacion * 60 * 1000
         ' The labels are only updated while the window is shown.
         If minimizado = False Then
             lb_miip.Text = ObtenerIP()
@@ -52,6 +53,8 @@ Public Class Form1
         If tm IsNot Nothing Then
             tm.Stop()
         End If
+        ' With the interval at 0 ("No") no timer runs.
+        If My.Settings.TiempoActualizacion <= 0 Then Exit Sub
         tm = New Timer
         AddHandler tm.Tick, AddressOf tm_Tick
         tm.Interval = My.Settings.TiempoActualizacion * 60 * 1000
@@ -128,6 +131,8 @@ Public Class Form1
         p.ProcessorAffinity = aff
     End Sub
     Public Sub Actualizarr()
+        My.Settings.UltimaActualizacion = Date.Now
+        My.Settings.Save()
         actualizacion.Actualizar()
     End Sub
     Public Sub MostrarMensaje(ByVal tx As String, Optional ByVal titulo As String = "NortaRa2")
@@ -163,7 +168,7 @@ Public Class Form1
         Afinidad()
         tm = New Timer
         tm.Enabled = False
-        tm.Interval = My.Settings.TiempoActualizacion * 60 * 1000
+        If My.Settings.TiempoActualizacion > 0 Then tm.Interval = My.Settings.TiempoActualizacion * 60 * 1000
         nfi.Icon = Me.Icon
 
         AddHandler ReportarErrorToolStripMenuItem.Click, AddressOf Reportar

@@ -80,7 +80,7 @@ Public Module Acciones
     ''' <remarks>Emplea automation.whatismyip.com para obtener la IP.</remarks>
     Public Function ObtenerIP() As String
         'Obtenemos nuestra IP simple
-        Dim url As String = "http://automation.whatismyip.com/n09230945.asp"
+        Dim url As String = My.Settings.UrlObtenerIP
         Dim IP As String = EnviarSolicitud(url)
         ' The response is trimmed because any surrounding whitespace or line breaks would break
         ' the IP string.
@@ -92,15 +92,15 @@ Public Module Acciones
     ''' </summary>
     ''' <returns>Objeto de la clase Credenciales. Tratar con <b>OC</b>.</returns>
     ''' <remarks>Ver clase Credenciales y Configuraciones.</remarks>
-    Public Function ObtenerCredenciales() As Credenciales
-        Dim cred As New Credenciales
+    Public Function ObtenerCredenciales() As GarsaNor.Objetos.ApiKey
+        Dim cred As New GarsaNor.Objetos.ApiKey
         Dim nombre As String
         Dim clave As String
         nombre = InputBox("Introduce el nombre de usuario:", "Nombre de usuario")
         clave = InputBox("Introduce tu clave API:", "Clave API", "obtenla en https://www.telvoro.com/admin/account/apikey/")
-        ' Credenciales takes the key first and the user name second. A cancelled InputBox gives an
+        ' ApiKey takes the key first and the user name second. A cancelled InputBox gives an
         ' empty string.
-        cred = New Credenciales(clave, nombre)
+        cred = New GarsaNor.Objetos.ApiKey(clave, nombre)
         Return cred
     End Function
 

@@ -7,7 +7,7 @@ Public Class frmgest
             Dim fila As New ListViewItem
             fila.Text = host.host
             fila.SubItems.Add(host.IP)
-            fila.SubItems.Add(host.creed.User)
+            fila.SubItems.Add(host.creed.UserName)
             ListView1.Items.Add(fila)
         Next
     End Sub

@@ -1,0 +1,41 @@
+Option Strict On
+Option Explicit On
+
+Namespace My.Resources
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(),  _
+     Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
+    Friend Module Resources
+
+        Private resourceMan As Global.System.Resources.ResourceManager
+
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+        Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If Object.ReferenceEquals(resourceMan, Nothing) Then
+                    resourceMan = New Global.System.Resources.ResourceManager("NortaRa2.Resources", GetType(Resources).Assembly)
+                End If
+                Return resourceMan
+            End Get
+        End Property
+
+        Friend ReadOnly Property sitebg() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("sitebg"), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property dondnslogo() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("dondnslogo"), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property nortara() As Byte()
+            Get
+                Return CType(ResourceManager.GetObject("nortara"), Byte())
+            End Get
+        End Property
+    End Module
+End Namespace

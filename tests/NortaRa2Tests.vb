@@ -1,0 +1,56 @@
+Imports System.Windows.Forms
+Imports NortaRa2
+
+Public Class NortaRa2Tests
+    Private Function Host(ByVal nombre As String, ByVal usuario As String, ByVal clave As String) As Hosti
+        Dim h As New Hosti()
+        h.CambiarHost(nombre) : h.CambiarIP("10.2.2.2")
+        h.creed = New GarsaNor.Objetos.ApiKey(clave, usuario)
+        Return h
+    End Function
+
+    <Fact>
+    Public Sub LosHostsSeGuardanYSeCargan()
+        Dim ruta As String = Path.Combine(Carpeta(), "mishosts.xml")
+        Dim l As New hosts()
+        l.Add(Host("luis.example.com", "luis", "claveluis"))
+        l.Guardar(ruta)
+        Dim c As New hosts(ruta)
+        Assert.Equal("luis.example.com", c(0).host)
+        Assert.Equal("10.2.2.2", c(0).IP)
+        Assert.Equal("claveluis", c(0).creed.Clave)
+        Assert.Empty(New hosts(Path.Combine(Carpeta(), "no.xml")))
+    End Sub
+
+    <Fact>
+    Public Sub UnHostSeActualizaEnElServicio()
+        Servicio()
+        HiloDeFormularios()
+        Dim resultados As New List(Of Boolean)
+        For Each h As Hosti In {Host("luis.example.com", "luis", "claveluis"), Host("luis.example.com", "luis", "mala")}
+            AddHandler h.Actualizado, Sub(n As String, ok As Boolean, info As String) resultados.Add(ok)
+            h.Actualizar()
+        Next
+        Dim fin As DateTime = DateTime.Now.AddSeconds(10)
+        While resultados.Count < 2 AndAlso DateTime.Now < fin
+            Application.DoEvents()
+        End While
+        Assert.Contains(True, resultados)
+        Assert.Contains(False, resultados)
+        Assert.Contains("luis.example.com 127.0.0.1", Registro())
+    End Sub
+
+    <Fact>
+    Public Sub ConElIntervaloEnNoNoHayTemporizador()
+        Using f As New Form1()
+            NortaRa2.My.MySettings.Default.TiempoActualizacion = 0
+            f.Reanudar()
+            Assert.Null(f.tm)
+            NortaRa2.My.MySettings.Default.TiempoActualizacion = 15
+            f.Reanudar()
+            Assert.Equal(15 * 60 * 1000, f.tm.Interval)
+            Assert.True(f.tm.Enabled)
+            f.tm.Stop()
+        End Using
+    End Sub
+End Class
