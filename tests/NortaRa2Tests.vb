@@ -41,11 +41,28 @@ Public Class NortaRa2Tests
     End Sub
 
     <Fact>
-    Public Sub ConElIntervaloEnNoNoHayTemporizador()
+    Public Sub ConElIntervaloEnNoNoHayTemporizadorYSeActualizaAMano()
+        Apuntar(GetType(Form1), Servicio())
+        HiloDeFormularios()
         Using f As New Form1()
+            NortaRa2.My.MySettings.Default.UltimaActualizacion = Date.Now
+            f.MisHost = New hosts()
+            f.MisHost.Add(Host("luis.example.com", "luis", "claveluis"))
             NortaRa2.My.MySettings.Default.TiempoActualizacion = 0
             f.Reanudar()
             Assert.Null(f.tm)
+            f.tm = New Timer()
+            ' What the menu's "No" runs.
+            f.Detener()
+            f.Reanudar()
+            Dim antes As String = Registro()
+            f.Actualizar()
+            Dim fin As DateTime = DateTime.Now.AddSeconds(10)
+            While Registro() = antes AndAlso DateTime.Now < fin
+                Application.DoEvents()
+            End While
+            Assert.Equal(antes & "luis.example.com 127.0.0.1" & vbLf, Registro())
+            Assert.False(f.tm.Enabled)
             NortaRa2.My.MySettings.Default.TiempoActualizacion = 15
             f.Reanudar()
             Assert.Equal(15 * 60 * 1000, f.tm.Interval)

@@ -59,8 +59,16 @@ Public Class NortaRaNETTests
     <Fact>
     Public Sub CambiarTiempoSoloAceptaLosIntervalosDelMenu()
         Preparar()
+        NortaRa.NET.aplicacion.CambiarTiempo(5)
+        Dim viejo As NortaRa.NET.ntemp = App.Application.Temporizador
         NortaRa.NET.aplicacion.CambiarTiempo(15)
         Assert.Equal(15, App.Application.cfg.TiempoActualizacion)
+        ' The cancelled run of the old timer ends within a second and starts no other.
+        Dim fin As DateTime = DateTime.Now.AddSeconds(3)
+        While DateTime.Now < fin
+            Application.DoEvents()
+        End While
+        Assert.False(viejo.EnMarcha)
         Assert.True(App.Application.Temporizador.EnMarcha)
         NortaRa.NET.aplicacion.CambiarTiempo(7)
         Assert.Equal(0, App.Application.cfg.TiempoActualizacion)

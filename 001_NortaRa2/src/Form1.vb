@@ -53,14 +53,14 @@ Public Class Form1
         If tm IsNot Nothing Then
             tm.Stop()
         End If
-        ' With the interval at 0 ("No") no timer runs.
+        Detenido = False
+        ' With the interval at 0 ("No") no timer runs, but updates are no longer stopped.
         If My.Settings.TiempoActualizacion <= 0 Then Exit Sub
         tm = New Timer
         AddHandler tm.Tick, AddressOf tm_Tick
         tm.Interval = My.Settings.TiempoActualizacion * 60 * 1000
         tm.Enabled = True
         tm.Start()
-        Detenido = False
     End Sub
     ''' <summary>
     ''' With a host, it is added and saved to mishosts.xml. Without one, the add form opens.
@@ -269,6 +269,8 @@ Public Class Form1
         e.Cancel = True
     End Sub
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' Mono raises Load again when Minimizar recreates the window; Iniciar runs once.
+        RemoveHandler Me.Load, AddressOf Form1_Load
         Me.Iniciar()
     End Sub
     Private Sub ActToolStripMenuItem_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ActToolStripMenuItem.DropDownItemClicked

@@ -90,14 +90,18 @@ Public Class ntemp
     End Sub
 
     Private Sub bg_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+        ' A cancelled run was stopped by Detener, which already did the bookkeeping; it starts no other.
+        If e.Cancelled Then
+            Exit Sub
+        End If
         EnMarcha = False
         ' Hosts are reported as updated only when the run neither failed nor was cancelled.
         If e.Error IsNot Nothing Or e.Cancelled Then
         Else
             aplicacion.HostsActualizados()
         End If
-        ' Runs after every run, failed ones included, so the cycle repeats until the interval is
-        ' zero or less.
+        ' Runs after every finished run, failed ones included, so the cycle repeats until the
+        ' interval is zero or less.
         If My.Application.cfg.TiempoActualizacion <= 0 Then
             Detener()
         Else

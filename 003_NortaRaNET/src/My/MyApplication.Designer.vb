@@ -17,7 +17,7 @@ Namespace My
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.NortaRa.NET.Form1
+            Me.MainForm = Global.NortaRa.NET.frmtoken
         End Sub
     End Class
 End Namespace
