@@ -5,11 +5,7 @@ Public Class DonDTests
     Private Function Pulsar(ByVal d As DonD) As String
         Dim estado As Control = d.Controls.Find("lbEstado", True)(0)
         CType(d.Controls.Find("btActualizar", True)(0), Button).PerformClick()
-        Dim fin As DateTime = DateTime.Now.AddSeconds(10)
-        While estado.Text = "Actualizando.." AndAlso DateTime.Now < fin
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
+        Esperar(Function() estado.Text <> "Actualizando..")
         Return estado.Text
     End Function
 

@@ -50,6 +50,15 @@ Public Module Entorno
         SynchronizationContext.SetSynchronizationContext(New Windows.Forms.WindowsFormsSynchronizationContext())
     End Sub
 
+    ''' <summary>Pumps this thread's messages until the condition holds or the seconds run out.</summary>
+    Public Sub Esperar(ByVal hasta As Func(Of Boolean), Optional ByVal segundos As Integer = 10)
+        Dim fin As DateTime = DateTime.Now.AddSeconds(segundos)
+        While Not hasta() AndAlso DateTime.Now < fin
+            Windows.Forms.Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+    End Sub
+
     Public Function Carpeta() As String
         Dim d As String = Path.Combine(Path.GetTempPath(), "nortara-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(d)

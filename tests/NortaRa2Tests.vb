@@ -31,10 +31,7 @@ Public Class NortaRa2Tests
             AddHandler h.Actualizado, Sub(n As String, ok As Boolean, info As String) resultados.Add(ok)
             h.Actualizar()
         Next
-        Dim fin As DateTime = DateTime.Now.AddSeconds(10)
-        While resultados.Count < 2 AndAlso DateTime.Now < fin
-            Application.DoEvents()
-        End While
+        Esperar(Function() resultados.Count >= 2)
         Assert.Contains(True, resultados)
         Assert.Contains(False, resultados)
         Assert.Contains("luis.example.com 127.0.0.1", Registro())
@@ -57,10 +54,7 @@ Public Class NortaRa2Tests
             f.Reanudar()
             Dim antes As String = Registro()
             f.Actualizar()
-            Dim fin As DateTime = DateTime.Now.AddSeconds(10)
-            While Registro() = antes AndAlso DateTime.Now < fin
-                Application.DoEvents()
-            End While
+            Esperar(Function() Registro() <> antes)
             Assert.Equal(antes & "luis.example.com 127.0.0.1" & vbLf, Registro())
             Assert.False(f.tm.Enabled)
             NortaRa2.My.MySettings.Default.TiempoActualizacion = 15

@@ -48,10 +48,7 @@ Public Class NortaRaNETTests
         Next
         Dim antes As Integer = Registro().Split(ChrW(10)).Length
         NortaRa.NET.aplicacion.Actualizar()
-        Dim fin As DateTime = DateTime.Now.AddSeconds(10)
-        While Registro().Split(ChrW(10)).Length = antes AndAlso DateTime.Now < fin
-            Application.DoEvents()
-        End While
+        Esperar(Function() Registro().Split(ChrW(10)).Length <> antes)
         Assert.EndsWith("otra.example.com 127.0.0.1" & vbLf, Registro())
         Assert.NotEqual("Nunca", App.Application.cfg.UltimaActualizacionDeHosts)
     End Sub
@@ -64,10 +61,7 @@ Public Class NortaRaNETTests
         NortaRa.NET.aplicacion.CambiarTiempo(15)
         Assert.Equal(15, App.Application.cfg.TiempoActualizacion)
         ' The cancelled run of the old timer ends within a second and starts no other.
-        Dim fin As DateTime = DateTime.Now.AddSeconds(3)
-        While DateTime.Now < fin
-            Application.DoEvents()
-        End While
+        Esperar(Function() False, 3)
         Assert.False(viejo.EnMarcha)
         Assert.True(App.Application.Temporizador.EnMarcha)
         NortaRa.NET.aplicacion.CambiarTiempo(7)
