@@ -7,7 +7,7 @@ Public Class ActualizadorTests
     Private Function EscribirPaquete(ByVal ruta As String, ByVal nombre As String, ByVal version As String, ParamArray archivos As String()) As String
         Dim x As New XElement("Paquete",
             New XElement(XName.Get("Manifiesto", Ns), New XElement(XName.Get("Nombre", Ns), nombre), New XElement(XName.Get("Version", Ns), version), New XElement(XName.Get("Cambios", Ns), "- Arreglos")),
-            New XElement(XName.Get("Archivos", Ns), archivos.Select(Function(a) New XElement(XName.Get("Archivo", Ns), New XElement(XName.Get("Nombre", Ns), a), New XElement(XName.Get("Contenido", Ns), Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("nuevo " & a)))))))
+            New XElement(XName.Get("Archivos", Ns), archivos.Select(Function(a) New XElement(XName.Get("Archivo", Ns), New XElement(XName.Get("Nombre", Ns), a), If(a = "vacio.txt", Nothing, New XElement(XName.Get("Contenido", Ns), Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("nuevo " & a))))))))
         x.Save(ruta)
         Return ruta
     End Function
@@ -36,11 +36,13 @@ Public Class ActualizadorTests
         Directory.CreateDirectory(app)
         File.WriteAllText(Path.Combine(app, "GarsaNor.dll"), "viejo")
         File.Copy(GetType(Actualizador.actsvc.actualizador).Assembly.Location, Path.Combine(raiz, "Actualizador.exe"))
-        Dim pq As String = EscribirPaquete(Path.Combine(raiz, "paquete.xml"), "Prueba", "2.0.0.0", "GarsaNor.dll", "../fuera.txt")
+        Dim pq As String = EscribirPaquete(Path.Combine(raiz, "paquete.xml"), "Prueba", "2.0.0.0", "vacio.txt", "GarsaNor.dll", "../fuera.txt")
         Dim p As Process = Process.Start("mono", """" & Path.Combine(raiz, "Actualizador.exe") & """ ""Prueba#1.0.0.0#" & app & "#file:" & pq & "#""")
         Assert.True(p.WaitForExit(60000))
         Assert.Equal("viejo", File.ReadAllText(Path.Combine(app, "1.0.0.0", "GarsaNor.dll")))
         Assert.Equal("nuevo GarsaNor.dll", File.ReadAllText(Path.Combine(app, "GarsaNor.dll")))
         Assert.False(File.Exists(Path.Combine(raiz, "fuera.txt")))
+        ' An entry with no content is skipped.
+        Assert.False(File.Exists(Path.Combine(app, "vacio.txt")))
     End Sub
 End Class

@@ -126,6 +126,10 @@ Public Class AccionesTests
             Assert.Equal("", Funciones.Acciones.AñadirAhostsWindows("ana.example.com", False))
             Assert.DoesNotContain("ana.example.com", File.ReadAllText(hosts))
             Assert.Contains("localhost", File.ReadAllText(hosts))
+            ' A hosts file that cannot be written gives the error message.
+            Using abierto As New FileStream(hosts, FileMode.Open, FileAccess.Read, FileShare.Read)
+                Assert.StartsWith("Error", Funciones.Acciones.AñadirAhostsWindows("ana.example.com", True))
+            End Using
         Finally
             Directory.SetCurrentDirectory(previa)
         End Try
@@ -136,6 +140,9 @@ Public Class AccionesTests
         Assert.Equal("1.2.3.4", Funciones.Manipular.Entre("<ip>1.2.3.4</ip>", "<ip>", "</ip>"))
         Assert.Equal("", Funciones.Manipular.Entre("<ip>1.2.3.4", "<ip>", "</ip>"))
         Assert.Equal("", Manipular.Entre("sin nada", "<ip>", "</ip>"))
+        ' An empty response, shorter than the start text.
+        Assert.Equal("", Funciones.Manipular.Entre("", "<ip>", "</ip>"))
+        Assert.Equal("", Manipular.Entre("", "<ip>", "</ip>"))
         Assert.True(Funciones.Manipular.NombreDeHostValido("ana.example.com"))
         Assert.False(Funciones.Manipular.NombreDeHostValido("localhost"))
     End Sub

@@ -64,4 +64,23 @@ Public Class NortaRa2Tests
             f.tm.Stop()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub SinServicioLaIPEsUnTextoDeError()
+        NortaRa2.My.MySettings.Default("UrlObtenerIP") = "http://127.0.0.1:1/"
+        Try
+            Assert.StartsWith("error : ", Acciones.ObtenerIP())
+        Finally
+            Apuntar(GetType(Form1), Servicio())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AlApagarWindowsLaVentanaSeCierra()
+        Using f As New Form1()
+            Dim e As New FormClosingEventArgs(CloseReason.WindowsShutDown, False)
+            GetType(Form).GetMethod("OnFormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {e})
+            Assert.False(e.Cancel)
+        End Using
+    End Sub
 End Class

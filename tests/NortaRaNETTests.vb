@@ -85,4 +85,29 @@ Public Class NortaRaNETTests
         NortaRa.NET.aplicacion.CargarArchivo(Path.Combine(Carpeta(), "no.xml"))
         Assert.Equal("ca", App.Application.cfg.Idioma)
     End Sub
+
+    <Fact>
+    Public Sub FrmclavesQuitaLaClaveDeLaFilaElegida()
+        Dim k As Objetos.ApiKey = Preparar()
+        App.Application.MisClaves.Add(New Objetos.ApiKey("otraclave", "ana"))
+        Using f As New NortaRa.NET.frmclaves()
+            f.Show()
+            f.ListView1.Items(1).Selected = True
+            f.Quitar()
+        End Using
+        Assert.Same(k, Assert.Single(App.Application.MisClaves))
+    End Sub
+
+    <Fact>
+    Public Sub FrmrepSinClavesEnviaConElUsuarioDelSistema()
+        Preparar()
+        App.Application.MisClaves.Clear()
+        Using f As New NortaRa.NET.frmrep()
+            f.Show()
+            f.TextBox1.Text = "falla sin claves"
+            f.Button1.PerformClick()
+        End Using
+        Dim informes = Directory.GetFiles(Path.Combine(Datos, "informes")).Select(Function(a) File.ReadAllLines(a))
+        Assert.Contains(informes, Function(i) i(1) = Environment.UserName AndAlso i(3) = "falla sin claves")
+    End Sub
 End Class

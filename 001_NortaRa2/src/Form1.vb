@@ -18,6 +18,8 @@ Public Class Form1
         Dim miHosthi As New Hosti
         If Detenido = False Then
             For Each miHosthi In MisHost
+                ' Removed first, so each pass leaves one handler and reports a failure once.
+                RemoveHandler miHosthi.Actualizado, AddressOf HostActualizado
                 AddHandler miHosthi.Actualizado, AddressOf HostActualizado
                 miHosthi.Actualizar()
             Next
@@ -224,7 +226,7 @@ Public Class Form1
     End Sub
     ''' <summary>
     ''' The order matters: stop the timer, save settings, hide to the tray, run Actualizarr, then
-    ''' End. End is needed because FormClosing always cancels.
+    ''' End. End is needed because FormClosing cancels a close by the user.
     ''' </summary>
     Public Sub Salir()
         Me.Detener("Cerrando aplicación")
@@ -261,10 +263,11 @@ Public Class Form1
 #End Region
 #Region "Control de ventana"
     ''' <summary>
-    ''' Closing the window only hides it to the tray and cancels the close. The process ends only
-    ''' through Salir.
+    ''' Closing the window only hides it to the tray and cancels the close. The process ends
+    ''' through Salir, or when Windows logs off or shuts down.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.WindowsShutDown Then Exit Sub
         Me.Minimizar()
         e.Cancel = True
     End Sub

@@ -45,12 +45,10 @@ End Class
     End Sub
 
     Public Sub Guardar(ByVal ruta As String)
-        Dim fs As New IO.FileStream(ruta, IO.FileMode.Create)
-        Try
-            Call New Xml.Serialization.XmlSerializer(GetType(hosts)).Serialize(fs, Me)
-        Catch ex As Exception
-        End Try
-        fs.Close()
+        ' Serialized to memory first: a failure is raised and leaves the file as it was.
+        Dim fs As New IO.MemoryStream
+        Call New Xml.Serialization.XmlSerializer(GetType(hosts)).Serialize(fs, Me)
+        IO.File.WriteAllBytes(ruta, fs.ToArray())
     End Sub
 
 End Class

@@ -1,4 +1,4 @@
-Imports Microsoft.Win32
+﻿Imports Microsoft.Win32
 Imports System.Text.RegularExpressions
 Imports System.ComponentModel
 
@@ -52,23 +52,24 @@ Public Module Acciones
         Dim respuesta As String
         Dim req As Net.HttpWebRequest = Net.WebRequest.Create(url)
         req.UserAgent = "NortaRa versión croket"
-        Dim resp As Net.HttpWebResponse = req.GetResponse
+        Dim resp As Net.HttpWebResponse = Nothing
         Dim sread As IO.StreamReader
 
         respuesta = ""
         Try
+            resp = req.GetResponse
             Dim stream As IO.Stream = resp.GetResponseStream()
             sread = New IO.StreamReader(stream)
             respuesta = sread.ReadToEnd()
             sread.Close()
             stream.Close()
         Catch ex As Exception
-            ' Errors while reading the body come back as text starting with "error : ", so callers
-            ' must check for that prefix.
+            ' Errors while connecting or reading the body come back as text starting with "error : ",
+            ' so callers must check for that prefix.
             respuesta = "error : " & ex.Message
         End Try
 
-        resp.Close()
+        If resp IsNot Nothing Then resp.Close()
         Return respuesta
 
     End Function
@@ -180,7 +181,8 @@ Public Module Acciones
     ''' <param name="e">RunWorkerCompletedEventArgs</param>
     ''' <remarks>Rutina de ayuda</remarks>
     Private Sub ayudadico(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
-        Kill(e.Result)
+        ' A failed run has no Result to read: reading it would throw the worker's error here.
+        If e.Error Is Nothing Then Kill(e.Result)
     End Sub
 
     ''' <summary>

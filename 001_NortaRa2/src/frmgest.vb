@@ -8,6 +8,7 @@ Public Class frmgest
             fila.Text = host.host
             fila.SubItems.Add(host.IP)
             fila.SubItems.Add(host.creed.UserName)
+            fila.Tag = host
             ListView1.Items.Add(fila)
         Next
     End Sub
@@ -21,9 +22,9 @@ Public Class frmgest
         Dim rmv As New hosts
         For Each selitm As ListViewItem In ListView1.SelectedItems
             For Each item As Hosti In NortaRa2.Form1.MisHost
-                ' Rows are matched to hosts by domain name only, and Exit For keeps just the first
-                ' host with that name.
-                If item.host = selitm.Text Then
+                ' Each row keeps its own host in Tag, so two hosts with the same domain name are
+                ' told apart.
+                If item Is selitm.Tag Then
                     rmv.Add(item)
                     Exit For
                 End If
@@ -43,7 +44,7 @@ Public Class frmgest
         Dim rmv As New hosts
         For Each selitm As ListViewItem In ListView1.SelectedItems
             For Each item As Hosti In NortaRa2.Form1.MisHost
-                If item.host = selitm.Text Then
+                If item Is selitm.Tag Then
                     rmv.Add(item)
                     Exit For
                 End If

@@ -8,9 +8,9 @@ Public Class Form1
     End Sub
     Public Sub AñadirPorCodigo()
         Dim nuevo As New DonD("midominio2.com", "minombre", "miclaveapidetelvoro")
-        ' Remove the earlier copy first, so repeated clicks leave only one code-added control in
-        ' GroupBox3.
-        If añadidoXCodigo IsNot Nothing Then GroupBox3.Controls.Remove(añadidoXCodigo)
+        ' Remove and dispose of the earlier copy first, so repeated clicks leave only one
+        ' code-added control in GroupBox3 and release the old one's window.
+        If añadidoXCodigo IsNot Nothing Then GroupBox3.Controls.Remove(añadidoXCodigo) : añadidoXCodigo.Dispose()
         añadidoXCodigo = nuevo
         GroupBox3.Controls.Add(nuevo)
     End Sub

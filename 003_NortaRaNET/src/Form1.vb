@@ -234,7 +234,7 @@ Public Class Form1
             Me.CatalánToolStripMenuItem.Text = .Obtener("catalan", ci)
             Me.VascoToolStripMenuItem.Text = .Obtener("vasco", ci)
             'Menu info
-            MisFrases.Form1.Obtener("versionn", ci)
+            Me.VersiónToolStripMenuItem.Text = MisFrases.Form1.Obtener("versionn", ci)
         End With
 
         Dim Updt As String = My.Application.cfg.UltimaActualizacionDeHosts

@@ -100,13 +100,18 @@ Module aplicacion
         Catch ex As Exception
         End Try
 
-        'creamos la extension
-        My.Computer.Registry.ClassesRoot.CreateSubKey(input).SetValue("", descripcion, _
-        Microsoft.Win32.RegistryValueKind.String)
+        ' Without rights to the classes root (a user who is not an administrator) the association
+        ' is not written and the program starts all the same.
+        Try
+            'creamos la extension
+            My.Computer.Registry.ClassesRoot.CreateSubKey(input).SetValue("", descripcion, _
+            Microsoft.Win32.RegistryValueKind.String)
 
-        'creamos la descripcion e icono asociado y guardamos los cambios
-        My.Computer.Registry.ClassesRoot.CreateSubKey("DonDNSNET\shell\open\command").SetValue("", My.Application.Info.DirectoryPath & _
-        "\" & My.Application.Info.AssemblyName & ".exe ""%1"" ", Microsoft.Win32.RegistryValueKind.String)
+            'creamos la descripcion e icono asociado y guardamos los cambios
+            My.Computer.Registry.ClassesRoot.CreateSubKey("DonDNSNET\shell\open\command").SetValue("", """" & My.Application.Info.DirectoryPath & _
+            "\" & My.Application.Info.AssemblyName & ".exe"" ""%1"" ", Microsoft.Win32.RegistryValueKind.String)
+        Catch ex As Exception
+        End Try
 
     End Sub
 
@@ -135,7 +140,8 @@ Module aplicacion
 
         ' Everything is saved and the tray icon hidden before End, because End stops the process
         ' at once.
-        My.Application.cfg.Posicion = Form1.Location
+        ' While minimized the form is disposed and Minimizar has already kept its position.
+        If Not My.Application.minimizado Then My.Application.cfg.Posicion = Form1.Location
         GuardarConfig()
         GuardarDatos()
 
@@ -221,6 +227,9 @@ Module aplicacion
             ' again when the balloon closes or is clicked. While minimized, the icon must stay, so
             ' the handlers are removed.
             If Not My.Application.minimizado Then
+                ' Removed first, so each balloon leaves one handler pair.
+                RemoveHandler My.Application.nfi.BalloonTipClosed, AddressOf mensajeoff
+                RemoveHandler My.Application.nfi.BalloonTipClicked, AddressOf mensajeoff
                 AddHandler My.Application.nfi.BalloonTipClosed, AddressOf mensajeoff
                 AddHandler My.Application.nfi.BalloonTipClicked, AddressOf mensajeoff
             Else
@@ -237,7 +246,7 @@ Module aplicacion
         End With
     End Sub
 
-    Public Sub mensajeoff()
+    Public Sub mensajeoff(ByVal sender As Object, ByVal e As EventArgs)
         If Not My.Application.minimizado Then
             My.Application.nfi.Visible = False
         End If

@@ -11,6 +11,7 @@ Public Class frmclaves
         li.Text = nx.UserName
         ' The sub-item order must match the columns: user name first, then API key.
         li.SubItems.Add(nx.Clave)
+        li.Tag = nx
         ListView1.Items.Add(li)
     End Sub
 
@@ -41,11 +42,11 @@ Public Class frmclaves
         Dim ls As New List(Of Objetos.ApiKey)
         Dim li As ListViewItem
 
-        ' Rows map back to stored keys by user name only. If two keys share a user name, each
-        ' selected row removes the first stored key with that name.
+        ' Each row keeps its own stored key in Tag, so two keys with the same user name are told
+        ' apart.
         For Each li In ListView1.SelectedItems
             For Each nx As Objetos.ApiKey In My.Application.MisClaves
-                If nx.UserName = li.Text Then
+                If nx Is li.Tag Then
                     ls.Add(nx)
                     Exit For
                 End If

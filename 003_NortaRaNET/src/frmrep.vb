@@ -39,7 +39,7 @@ Public Class frmrep
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Uses the first stored key's user name, or the Windows user name when no keys exist.
-        Dim Usuario As String = CStr(IIf(My.Application.MisClaves.Count > 0, My.Application.MisClaves.Item(0).UserName, Environment.UserName))
+        Dim Usuario As String = CStr(If(My.Application.MisClaves.Count > 0, My.Application.MisClaves.Item(0).UserName, Environment.UserName))
         ' Only the exact text "TelvoRo" sends the report to the registrar. Any other combo
         ' text, including text the user types in, goes to the author.
         GarsaNor.Funciones.Acciones.Reportar(TextBox1.Text, Usuario, IIf(ComboBox1.Text = "TelvoRo", True, False))

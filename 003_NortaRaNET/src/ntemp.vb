@@ -90,8 +90,9 @@ Public Class ntemp
     End Sub
 
     Private Sub bg_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
-        ' A cancelled run was stopped by Detener, which already did the bookkeeping; it starts no other.
-        If e.Cancelled Then
+        ' A cancelled run, or one whose worker Detener has dropped, was stopped by Detener, which
+        ' already did the bookkeeping; it starts no other.
+        If e.Cancelled OrElse sender IsNot bg Then
             Exit Sub
         End If
         EnMarcha = False

@@ -81,6 +81,7 @@ Public Class Form1
                 Try
                     pq = DirectCast(de.Deserialize(fs), actsvc.Paquete)
                 Catch ex As Exception
+                    fs.Close()
                     Return Nothing
                 End Try
                 fs.Close()
@@ -88,6 +89,7 @@ Public Class Form1
                 If p.Length > 0 Then
                     For i As Integer = 0 To p.Length - 1
                         p(i).Kill()
+                        p(i).WaitForExit()
                     Next
                 End If
                 '---------------------
@@ -112,10 +114,10 @@ Public Class Form1
                     Next
                 Next
                 For Each file1 As actsvc.Archivo In pq.Archivos
-                    Dim doc As Byte() = Convert.FromBase64String(file1.Contenido)
                     If String.IsNullOrEmpty(file1.Nombre) Or String.IsNullOrEmpty(file1.Contenido) Then
                         Continue For
                     End If
+                    Dim doc As Byte() = Convert.FromBase64String(file1.Contenido)
                     Dim destino As String = rutaDestino(co(2), file1.Nombre)
                     If destino Is Nothing Then
                         Continue For
@@ -143,10 +145,13 @@ Public Class Form1
         Dim pq As actsvc.Paquete = serv.Descargar(arg.m)
 
         CType(sender, BackgroundWorker).ReportProgress(50)
+        ' Cancelar, pressed during the download, stops here, before anything is changed.
+        If Cancelar Then Exit Sub
         Dim p() As Process = Process.GetProcessesByName(pq.Manifiesto.Nombre)
         If p.Length > 0 Then
             For i As Integer = 0 To p.Length - 1
                 p(i).Kill()
+                p(i).WaitForExit()
             Next
         End If
         CType(sender, BackgroundWorker).ReportProgress(65)
@@ -168,10 +173,10 @@ Public Class Form1
         Next
         CType(sender, BackgroundWorker).ReportProgress(80)
         For Each file1 As actsvc.Archivo In pq.Archivos
-            Dim doc As Byte() = Convert.FromBase64String(file1.Contenido)
             If String.IsNullOrEmpty(file1.Nombre) Or String.IsNullOrEmpty(file1.Contenido) Then
                 Continue For
             End If
+            Dim doc As Byte() = Convert.FromBase64String(file1.Contenido)
             Dim destino As String = rutaDestino(arg.comans(2), file1.Nombre)
             If destino Is Nothing Then
                 Continue For
@@ -180,6 +185,9 @@ Public Class Form1
             Try
                 des.Write(doc, 0, doc.Length)
             Catch ex As Exception
+                ' A file that could not be written ends the run as failed.
+                des.Close()
+                Throw
             End Try
             des.Close()
         Next
@@ -200,6 +208,8 @@ Public Class Form1
     End Sub
     Private Sub bg_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bg.RunWorkerCompleted
         Button1.Text = "Salir"
+        ' A failed run says so instead of keeping the last step's text.
+        If e.Error IsNot Nothing Then lb_estado.Text = "Error: " & e.Error.Message
     End Sub
     Private Sub LinkLabel3_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
         Process.Start("http://soporte.example/reportar.aspx?app=actualizador")

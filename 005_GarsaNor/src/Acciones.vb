@@ -135,7 +135,7 @@ Public Module Acciones
 
         If hay_err Then Return descerr
 
-        If cont <> "" And Not añadir Then
+        If Not añadir Then
             For Each lnh As String In cont.Split(CChar(vbCrLf))
                 If String.IsNullOrEmpty(Trim(lnh)) Then Continue For
                 If lnh(0) = "#" Then Continue For
@@ -149,14 +149,15 @@ Public Module Acciones
         End If
 
 
-        Dim sw As New StreamWriter(arch)
+        Dim sw As StreamWriter = Nothing
         Try
+            sw = New StreamWriter(arch)
             sw.Write(cont)
         Catch ex As Exception
             descerr = "Error " & CStr(IIf(añadir, "añadiendo", "quitando")) & "dominio del archivo hosts de Windows."
             hay_err = True
         End Try
-        sw.Close()
+        If sw IsNot Nothing Then sw.Close()
         Return descerr
 
     End Function

@@ -46,6 +46,6 @@ Public Module Actualizacion
     ''' <remarks></remarks>
     Public Sub ActualizarDesdeArchivo(ByVal ruta As String)
         Dim acts As String = ExtraerActualizador()
-        Process.Start(acts, String.Format("{0}#{1}#{2}#file:" & ruta & "#", argumentos(0), argumentos(1), argumentos(2)))
+        Process.Start(acts, String.Format("{0}#{1}#{2}#file:{3}#", argumentos(0), argumentos(1), argumentos(2), ruta))
     End Sub
 End Module

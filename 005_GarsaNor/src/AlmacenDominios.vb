@@ -28,7 +28,10 @@ Public Class AlmacenDominios
     ''' <param name="ruta">Archivo de guardado</param>
     ''' <remarks></remarks>
     Public Sub Guardar(ByVal ruta As String)
-        Guardar(New FileStream(ruta, FileMode.Create))
+        ' Serialized to memory first: a failure is raised and leaves the file as it was.
+        Dim ms As New MemoryStream
+        Guardar(ms)
+        File.WriteAllBytes(ruta, ms.ToArray())
     End Sub
 
 
@@ -60,6 +63,8 @@ Public Class AlmacenDominios
         Try
             formateador.Serialize(st, Me)
         Catch ex As Exception
+            st.Close()
+            Throw
         End Try
         st.Close()
     End Sub

@@ -30,7 +30,8 @@ Public Module Ayuda
 
     End Sub
     Private Sub ayudadico(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
-        Kill(CStr(e.Result))
+        ' A failed run has no Result to read: reading it would throw the worker's error here.
+        If e.Error Is Nothing Then Kill(CStr(e.Result))
     End Sub
 
 End Module

@@ -56,13 +56,16 @@ End Interface
     ''' <remarks></remarks>
     Public Sub Guardar(ByVal ruta As String)
 
-        Dim strea As New FileStream(ruta, FileMode.Create)
+        ' Serialized to memory first: a failure is raised and leaves the file as it was.
+        Dim strea As New MemoryStream
         Dim fm As New XmlSerializer(Me.GetType)
         Try
             fm.Serialize(strea, Me)
         Catch ex As Exception
+            Throw
         End Try
         strea.Close()
+        File.WriteAllBytes(ruta, strea.ToArray())
 
     End Sub
 

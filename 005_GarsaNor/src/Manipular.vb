@@ -72,7 +72,7 @@ Public Module Manipular
         Dim rtn As String = ""
 
         posi = texto.IndexOf(inicio, posicion)
-        posf = texto.IndexOf(fin, posi + tamano)
+        If posi <> -1 Then posf = texto.IndexOf(fin, posi + tamano)
 
         Dim too As Boolean
         If posi = -1 OrElse posf = -1 Then

@@ -31,14 +31,16 @@ Namespace Config
     End Sub
 
     Public Sub Guardar(ruta As String)
-        Dim fs As New FileStream(ruta, FileMode.Create)
+        ' Serialized to memory first: a failure is raised and leaves the file as it was.
+        Dim fs As New MemoryStream
         Dim xmlSerial As XmlSerializer = New XmlSerializer(Me.GetType)
         Try
             xmlSerial.Serialize(fs, Me)
         Catch ex As Exception
-           
+            Throw
         End Try
         fs.Close()
+        File.WriteAllBytes(ruta, fs.ToArray())
     End Sub
 
 

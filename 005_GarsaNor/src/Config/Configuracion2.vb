@@ -60,16 +60,17 @@ Namespace Config
         ''' <param name="ruta"></param>
         ''' <remarks></remarks>
         Public Sub Guardar(ByVal ruta As String)
-            ' FileMode.Create empties an existing file before Serialize runs. Serialization errors
-            ' are swallowed, so callers get no signal either way.
-            Dim fs As New System.IO.FileStream(ruta, IO.FileMode.Create)
+            ' Serialized to memory first: a failure is raised and leaves the file as it was.
+            Dim fs As New System.IO.MemoryStream
             Dim x As New System.Xml.Serialization.XmlSerializer(Me.GetType)
             Try
                 x.Serialize(fs, Me)
             Catch ex As Exception
                 ''Error al serializar
+                Throw
             End Try
             fs.Close()
+            System.IO.File.WriteAllBytes(ruta, fs.ToArray())
         End Sub
 #End Region
 

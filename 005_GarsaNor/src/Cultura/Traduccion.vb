@@ -11,15 +11,15 @@ Public Class Traduccion
     Public Idioma As String
     Public Sub Guardar(ruta As String)
         Dim xms As New XmlSerializer(Me.GetType)
-        Dim fs As New FileStream(ruta, FileMode.Create)
+        ' Serialized to memory first: a failure is raised and leaves the file as it was.
+        Dim fs As New MemoryStream
         Try
-            ' FileMode.Create has already truncated the file, so a swallowed serialization error
-            ' leaves it empty or partial.
             xms.Serialize(fs, Me)
         Catch ex As Exception
-
+            Throw
         End Try
         fs.Close()
+        File.WriteAllBytes(ruta, fs.ToArray())
     End Sub
 
     Public Sub Cargar(ruta As String)

@@ -108,7 +108,7 @@ Public Module Acciones
         If fallo Then
             Return res
         End If
-        If hst <> "" And Not añadir Then
+        If Not añadir Then
             Dim l() As String = hst.Split(New String() {vbCrLf}, StringSplitOptions.None)
             For Each s As String In l
                 If String.IsNullOrEmpty(Trim(s)) Then
@@ -131,14 +131,16 @@ Public Module Acciones
 
         ' The whole file is rewritten with the edited text, which needs write access to the system
         ' folder.
-        Dim fs As StreamWriter = New StreamWriter(url)
+        ' Opening it is inside the Try, so missing rights give the error message.
+        Dim fs As StreamWriter = Nothing
         Try
+            fs = New StreamWriter(url)
             fs.Write(hst)
         Catch ex As Exception
             res = "Error " & IIf(añadir, "añadiendo", "quitando") & "dominio del archivo hosts de Windows."
             fallo = True
         End Try
-        fs.Close()
+        If fs IsNot Nothing Then fs.Close()
         Return res
     End Function
 

@@ -77,8 +77,9 @@ Public Module Manipular
         Dim pf As Integer
         Dim cadena As String = ""
         pi = texto.IndexOf(inicio, posicion)
-        ' This runs even when inicio is missing; the check below discards that result.
-        pf = texto.IndexOf(fin, pi + tamanio)
+        ' fin is looked for only after a found inicio; otherwise pf stays 0 and the check below
+        ' returns "".
+        If pi <> -1 Then pf = texto.IndexOf(fin, pi + tamanio)
         If pi <> -1 And pf <> -1 Then
             ' Example: texto "a[xy]b", inicio "[", fin "]" gives pi 1, pf 4, Substring(2, 2) =
             ' "xy".

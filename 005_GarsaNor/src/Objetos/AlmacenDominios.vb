@@ -27,9 +27,11 @@ Public Class AlmacenDominios
     ''' <param name="ruta"></param>
     ''' <remarks></remarks>
     Public Sub Guardar(ByVal ruta As String)
-        Dim fs1 As New System.IO.FileStream(ruta, IO.FileMode.Create)
+        ' Serialized to memory first: a failure is raised and leaves the file as it was.
+        Dim fs1 As New System.IO.MemoryStream
         ' Guardar(Stream) closes the stream it is given.
         Guardar(fs1)
+        System.IO.File.WriteAllBytes(ruta, fs1.ToArray())
     End Sub
     ''' <summary>
     ''' Cargar desde un stream
@@ -61,6 +63,8 @@ Public Class AlmacenDominios
             x.Serialize(st, Me)
         Catch ex As Exception
             'No hemos podido serializar
+            st.Close()
+            Throw
         End Try
         st.Close()
     End Sub

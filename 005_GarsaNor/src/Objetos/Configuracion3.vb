@@ -59,14 +59,15 @@ copiar2:
         End If
     End Sub
     Public Sub Guardar(ByVal ruta As String)
-        ' FileMode.Create truncates the file first, and a serialization error is swallowed.
-        Dim FSConfig As New IO.FileStream(ruta, FileMode.Create)
+        ' Serialized to memory first: a failure is raised and leaves the file as it was.
+        Dim FSConfig As New IO.MemoryStream
         'INICIO DEL MODELADO OBJETO/XML
         Dim Serializador As New XmlSerializer(Me.GetType)
         Try : Serializador.Serialize(FSConfig, Me)
-        Catch : End Try
+        Catch : Throw : End Try
         'FIN DEL MODELADO OBJETO/XML
         FSConfig.Close()
+        IO.File.WriteAllBytes(ruta, FSConfig.ToArray())
     End Sub
 #End Region
 

@@ -55,7 +55,7 @@ Public Module Actualizacion
         Dim RutaDeActualizador = ExtraerActualizador()
         ' Adds a fourth field "file:" plus ruta. A ruta containing "#" would shift the field
         ' boundaries.
-        Process.Start(RutaDeActualizador, String.Format("{0}#{1}#{2}#file:" & ruta & "#", args))
+        Process.Start(RutaDeActualizador, String.Format("{0}#{1}#{2}#file:{3}#", args(0), args(1), args(2), ruta))
     End Sub
 
 End Module
