@@ -31,7 +31,7 @@ Public Class NortaRa2Tests
             AddHandler h.Actualizado, Sub(n As String, ok As Boolean, info As String) resultados.Add(ok)
             h.Actualizar()
         Next
-        Esperar(Function() resultados.Count >= 2)
+        Esperar(Function() resultados.Count >= 2, 30)
         Assert.Contains(True, resultados)
         Assert.Contains(False, resultados)
         Assert.Contains("luis.example.com 127.0.0.1", Registro())
