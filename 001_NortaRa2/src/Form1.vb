@@ -15,13 +15,12 @@ Public Class Form1
             Me.Reanudar()
         End If
 
-        Dim miHosthi As New Hosti
         If Detenido = False Then
-            For Each miHosthi In MisHost
+            For Each miHost As Hosti In MisHost
                 ' Removed first, so each pass leaves one handler and reports a failure once.
-                RemoveHandler miHosthi.Actualizado, AddressOf HostActualizado
-                AddHandler miHosthi.Actualizado, AddressOf HostActualizado
-                miHosthi.Actualizar()
+                RemoveHandler miHost.Actualizado, AddressOf HostActualizado
+                AddHandler miHost.Actualizado, AddressOf HostActualizado
+                miHost.Actualizar()
             Next
         End If
 
@@ -36,9 +35,9 @@ Public Class Form1
         End If
 
         ' Days truncates the difference, so 23h59m since UltimaActualizacion gives 0 and
-        ' Actualizarr does not run.
+        ' ActualizarPrograma does not run.
         If Date.Now.Subtract(My.Settings.UltimaActualizacion).Days >= 1 Then
-            Actualizarr()
+            ActualizarPrograma()
         End If
     End Sub
     Public Sub Detener(Optional ByVal extrainfo As String = "")
@@ -92,47 +91,46 @@ Public Class Form1
         End If
     End Sub
     ''' <summary>
-    ''' A True result from ComproparRecursos restarts the application instead of rearming the timer.
+    ''' A True result from ComprobarRecursos restarts the application instead of rearming the timer.
     ''' </summary>
     Private Sub tm_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.Actualizar()
-        If ComproparRecursos() = True Then
+        If ComprobarRecursos() = True Then
             My.Application.reiniciar()
         Else
             Me.Reanudar()
         End If
     End Sub
-    Public Sub hrelp()
+    Public Sub Ayudar()
         ayuda()
     End Sub
     Public Sub Afinidad()
-        Dim aftint As Integer = 1
+        Dim mascara As Integer = 1
         ' This pins the process to the highest-numbered processor with mask 1 << (count - 1). For
         ' example, 4 processors gives Case 3, mask 8, CPU 3. With more than 8 processors no case
         ' matches and the mask stays 1.
         Select Case Environment.ProcessorCount - 1
             Case 0
-                aftint = 1
+                mascara = 1
             Case 1
-                aftint = 2
+                mascara = 2
             Case 2
-                aftint = 4
+                mascara = 4
             Case 3
-                aftint = 8
+                mascara = 8
             Case 4
-                aftint = 16
+                mascara = 16
             Case 5
-                aftint = 32
+                mascara = 32
             Case 6
-                aftint = 64
+                mascara = 64
             Case 7
-                aftint = 128
+                mascara = 128
         End Select
         Dim p As Process = Process.GetCurrentProcess()
-        Dim aff As IntPtr = New IntPtr(aftint)
-        p.ProcessorAffinity = aff
+        p.ProcessorAffinity = New IntPtr(mascara)
     End Sub
-    Public Sub Actualizarr()
+    Public Sub ActualizarPrograma()
         My.Settings.UltimaActualizacion = Date.Now
         My.Settings.Save()
         actualizacion.Actualizar()
@@ -149,7 +147,7 @@ Public Class Form1
         Me.WindowState = FormWindowState.Minimized
         Me.Visible = False
         nfi.Visible = True
-        If Detenido = Not True Then
+        If Not Detenido Then
             Me.MostrarMensaje("NortaRa seguirá actualizando tus hosts cada " & My.Settings.TiempoActualizacion & " minutos")
         End If
         Dim p As Process = Process.GetCurrentProcess()
@@ -189,7 +187,7 @@ Public Class Form1
         AddHandler IniciarMinimizadoToolStripMenuItem.Click, AddressOf iniciarmin
         AddHandler ActualizarAlIniciarToolStripMenuItem.Click, AddressOf iniciaract
         AddHandler PictureBox1.Click, AddressOf visitar
-        AddHandler DocumentaciónToolStripMenuItem.Click, AddressOf hrelp
+        AddHandler DocumentaciónToolStripMenuItem.Click, AddressOf Ayudar
         If My.Settings.IniciarMinimizado = True Then
             Minimizar()
         End If
@@ -197,16 +195,16 @@ Public Class Form1
         IniciarConWindowsToolStripMenuItem.Checked = My.Settings.IniciarConWindows
         ActualizarAlIniciarToolStripMenuItem.Checked = My.Settings.ActualizarAlIniciar
         lb_miip.Text = ObtenerIP()
-        Dim sint As Integer = My.Settings.TiempoActualizacion
+        Dim minutos As Integer = My.Settings.TiempoActualizacion
         ' This checks the interval menu item whose Tag matches the saved setting.
         For Each trmi As ToolStripMenuItem In ActToolStripMenuItem.DropDownItems
-            If CInt(trmi.Tag) = sint Then
+            If CInt(trmi.Tag) = minutos Then
                 trmi.Checked = True
                 Exit For
             End If
         Next
         Cargarhosts()
-        If sint > 0 Then
+        If minutos > 0 Then
             Reanudar()
         End If
         If My.Settings.ActualizarAlIniciar = True Then
@@ -225,14 +223,14 @@ Public Class Form1
 
     End Sub
     ''' <summary>
-    ''' The order matters: stop the timer, save settings, hide to the tray, run Actualizarr, then
-    ''' End. End is needed because FormClosing cancels a close by the user.
+    ''' The order matters: stop the timer, save settings, hide to the tray, run ActualizarPrograma,
+    ''' then End. End is needed because FormClosing cancels a close by the user.
     ''' </summary>
     Public Sub Salir()
         Me.Detener("Cerrando aplicación")
         My.Settings.Save()
         Minimizar()
-        Actualizarr()
+        ActualizarPrograma()
         End
     End Sub
     Public Sub CopiarIP()
@@ -282,12 +280,12 @@ Public Class Form1
 
             trmi.Checked = False
         Next
-        Dim sint As Integer = CInt(e.ClickedItem.Tag)
+        Dim minutos As Integer = CInt(e.ClickedItem.Tag)
         ' Only 5, 15, 30 and 60 are valid intervals. Any other Tag, such as the "No" item's "0",
         ' stores 0 and stops automatic refresh.
-        Select Case sint
+        Select Case minutos
             Case 5, 15, 30, 60
-                My.Settings.TiempoActualizacion = sint
+                My.Settings.TiempoActualizacion = minutos
                 My.Settings.Save()
                 If Detenido = True Then
                     Reanudar()

@@ -94,15 +94,13 @@ Public Module Acciones
     ''' <returns>Objeto de la clase Credenciales. Tratar con <b>OC</b>.</returns>
     ''' <remarks>Ver clase Credenciales y Configuraciones.</remarks>
     Public Function ObtenerCredenciales() As GarsaNor.Objetos.ApiKey
-        Dim cred As New GarsaNor.Objetos.ApiKey
         Dim nombre As String
         Dim clave As String
         nombre = InputBox("Introduce el nombre de usuario:", "Nombre de usuario")
         clave = InputBox("Introduce tu clave API:", "Clave API", "obtenla en https://www.telvoro.com/admin/account/apikey/")
         ' ApiKey takes the key first and the user name second. A cancelled InputBox gives an
         ' empty string.
-        cred = New GarsaNor.Objetos.ApiKey(clave, nombre)
-        Return cred
+        Return New GarsaNor.Objetos.ApiKey(clave, nombre)
     End Function
 
     ''' <summary>
@@ -139,15 +137,15 @@ Public Module Acciones
     ''' </summary>
     ''' <remarks>Extrae el archivo de ayuda a la carpeta temporal del sistema.</remarks>
     Public Sub ayuda()
-        Dim ay() As Byte = My.Resources.nortara
-        Dim aye As New System.ComponentModel.BackgroundWorker
+        Dim datos() As Byte = My.Resources.nortara
+        Dim bg As New System.ComponentModel.BackgroundWorker
 
-        AddHandler aye.DoWork, AddressOf ayudado
-        AddHandler aye.RunWorkerCompleted, AddressOf ayudadico
+        AddHandler bg.DoWork, AddressOf ayudado
+        AddHandler bg.RunWorkerCompleted, AddressOf ayudadico
 
         ' The help bytes are passed as the argument, so the file is written and waited on away
         ' from the UI thread.
-        aye.RunWorkerAsync(ay)
+        bg.RunWorkerAsync(datos)
 
     End Sub
     ''' <summary>Trabajo del asistente</summary>
@@ -155,24 +153,24 @@ Public Module Acciones
     ''' <param name="e">DoWorkEventArgs</param>
     ''' <remarks>Rutina de ayuda.</remarks>
     Private Sub ayudado(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim ay() As Byte = e.Argument
-        Dim al As IO.FileStream
-        Dim pr As Diagnostics.Process
-        Dim rp As String
+        Dim datos() As Byte = e.Argument
+        Dim archivo As IO.FileStream
+        Dim visor As Diagnostics.Process
+        Dim ruta As String
 
-        rp = My.Computer.FileSystem.SpecialDirectories.Temp & "\NortaRa2.chm"
+        ruta = My.Computer.FileSystem.SpecialDirectories.Temp & "\NortaRa2.chm"
         ' FileMode.Create overwrites any copy left in the temp folder by an earlier run.
-        al = New IO.FileStream(rp, IO.FileMode.Create)
-        al.Write(ay, 0, ay.Length)
-        al.Close()
+        archivo = New IO.FileStream(ruta, IO.FileMode.Create)
+        archivo.Write(datos, 0, datos.Length)
+        archivo.Close()
 
-        pr = System.Diagnostics.Process.Start(rp)
+        visor = System.Diagnostics.Process.Start(ruta)
         ' The worker waits here until the help viewer closes, so the completed handler does not
         ' delete the file while it is open.
-        pr.WaitForExit()
+        visor.WaitForExit()
 
         ' The path goes to ayudadico through Result, and ayudadico deletes the temporary file.
-        e.Result = rp
+        e.Result = ruta
 
     End Sub
 
@@ -190,12 +188,12 @@ Public Module Acciones
     ''' </summary>
     ''' <returns>True si el uso de RAM es mayor que 200MB (muy poco probable). False si es normal.
     ''' <example>Muestra si la memoria muestra comportamientos anormales</example></returns>
-    Public Function ComproparRecursos() As Boolean
-        Dim pid As Process = Process.GetCurrentProcess()
+    Public Function ComprobarRecursos() As Boolean
+        Dim proceso As Process = Process.GetCurrentProcess()
         Dim miUso As Integer
         ' WorkingSet64 is in bytes and is converted to MB. CInt rounds, so 200.4 MB becomes 200
         ' and does not count as high.
-        miUso = CInt(pid.WorkingSet64 / 1024 / 1024)
+        miUso = CInt(proceso.WorkingSet64 / 1024 / 1024)
         If miUso > 200 Then
             Return True
         Else

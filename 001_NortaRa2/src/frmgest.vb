@@ -5,7 +5,7 @@ Public Class frmgest
         ListView1.Items.Clear()
         For Each host As Hosti In NortaRa2.Form1.MisHost
             Dim fila As New ListViewItem
-            fila.Text = host.host
+            fila.Text = host.Host
             fila.SubItems.Add(host.IP)
             fila.SubItems.Add(host.creed.UserName)
             fila.Tag = host
@@ -19,19 +19,19 @@ Public Class frmgest
         End If
         ' Matches are collected first and removed afterwards, so MisHost is not changed while it
         ' is being enumerated.
-        Dim rmv As New hosts
+        Dim seleccion As New hosts
         For Each selitm As ListViewItem In ListView1.SelectedItems
             For Each item As Hosti In NortaRa2.Form1.MisHost
                 ' Each row keeps its own host in Tag, so two hosts with the same domain name are
                 ' told apart.
                 If item Is selitm.Tag Then
-                    rmv.Add(item)
+                    seleccion.Add(item)
                     Exit For
                 End If
             Next
         Next
 
-        For Each itm As Hosti In rmv
+        For Each itm As Hosti In seleccion
             NortaRa2.Form1.QuitarHost(itm)
         Next
     End Sub
@@ -41,11 +41,11 @@ Public Class frmgest
             Exit Sub
         End If
 
-        Dim rmv As New hosts
+        Dim seleccion As New hosts
         For Each selitm As ListViewItem In ListView1.SelectedItems
             For Each item As Hosti In NortaRa2.Form1.MisHost
                 If item Is selitm.Tag Then
-                    rmv.Add(item)
+                    seleccion.Add(item)
                     Exit For
                 End If
             Next
@@ -60,7 +60,7 @@ Public Class frmgest
         Dim respuesta As DialogResult = SaveDialog.ShowDialog()
 
         If Not respuesta = Windows.Forms.DialogResult.Cancel Then
-            rmv.Guardar(SaveDialog.FileName)
+            seleccion.Guardar(SaveDialog.FileName)
         End If
 
     End Sub
