@@ -7,12 +7,11 @@ Public Class Form1
         AddHandler Button1.Click, AddressOf AñadirPorCodigo
     End Sub
     Public Sub AñadirPorCodigo()
-        Dim nuevo As New DonD("midominio2.com", "minombre", "miclaveapidetelvoro")
         ' Remove and dispose of the earlier copy first, so repeated clicks leave only one
         ' code-added control in GroupBox3 and release the old one's window.
         If añadidoXCodigo IsNot Nothing Then GroupBox3.Controls.Remove(añadidoXCodigo) : añadidoXCodigo.Dispose()
-        añadidoXCodigo = nuevo
-        GroupBox3.Controls.Add(nuevo)
+        añadidoXCodigo = New DonD("midominio2.com", "minombre", "miclaveapidetelvoro")
+        GroupBox3.Controls.Add(añadidoXCodigo)
     End Sub
     Public Sub funciones()
     End Sub
