@@ -57,7 +57,7 @@ Public Class NortaRaNETTests
     Public Sub CambiarTiempoSoloAceptaLosIntervalosDelMenu()
         Preparar()
         NortaRa.NET.aplicacion.CambiarTiempo(5)
-        Dim viejo As NortaRa.NET.ntemp = App.Application.Temporizador
+        Dim viejo As NortaRa.NET.Temporizador = App.Application.Temporizador
         NortaRa.NET.aplicacion.CambiarTiempo(15)
         Assert.Equal(15, App.Application.cfg.TiempoActualizacion)
         ' The cancelled run of the old timer ends within a second and starts no other.

@@ -19,21 +19,21 @@ Public Class Form1
     ''' in its name: Cada10MinutosToolStripMenuItem carries Tag "15", so clicking it passes 15.
     ''' </summary>
     Private Sub TiempoDeActualizaciónToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles TiempoDeActualizaciónToolStripMenuItem.DropDownItemClicked
-        Dim dropd As ToolStripMenuItem = Nothing
-        Dim segundos As Integer = 0
+        Dim marcado As ToolStripMenuItem = Nothing
+        Dim minutos As Integer = 0
 
         ' Every item is unchecked first so that only the clicked one ends up checked.
         For Each item As ToolStripMenuItem In TiempoDeActualizaciónToolStripMenuItem.DropDownItems
             item.Checked = False
             If e.ClickedItem.Name = item.Name Then
                 'elemento marcado
-                dropd = item
-                segundos = CInt(item.Tag)
+                marcado = item
+                minutos = CInt(item.Tag)
             End If
         Next
-        dropd.Checked = True
+        marcado.Checked = True
 
-        aplicacion.CambiarTiempo(segundos)
+        aplicacion.CambiarTiempo(minutos)
     End Sub
     ''' <summary>
     ''' Unlike the interval menu, these items are independent switches: only the clicked one
@@ -52,7 +52,7 @@ Public Class Form1
                     Case "win"
                         My.Application.cfg.IniciarConWindows = item.Checked
                         ' Only the Windows-startup option needs an action beyond storing the flag.
-                        aplicacion.IniciarConWIndows(item.Checked)
+                        aplicacion.IniciarConWindows(item.Checked)
                     Case "min"
                         My.Application.cfg.IniciarMinimizado = item.Checked
                     Case "act"
@@ -78,7 +78,7 @@ Public Class Form1
     ''' <summary>
     ''' Muestra informacion de la versión.
     ''' </summary>
-    Sub Versionn()
+    Sub MostrarVersion()
         MsgBox( _
                   "v " & My.Application.Info.Version.ToString & vbNewLine & _
                   My.Application.Info.CompanyName & vbNewLine & _
@@ -99,9 +99,9 @@ Public Class Form1
         End If
     End Sub
     Public Sub ActualizarAhora()
-        ' consincon can open the domain dialog, and it blocks the update unless at least one
-        ' enabled domain exists.
-        If consincon() Then
+        ' HayDominiosHabilitados can open the domain dialog, and it blocks the update unless at
+        ' least one enabled domain exists.
+        If HayDominiosHabilitados() Then
             ' ObtenerIP must return at least two elements: index 0 is the IP and index 1 is the
             ' country.
             Dim miip As String() = Funciones.Acciones.ObtenerIP()
@@ -126,13 +126,13 @@ Public Class Form1
     ''' </summary>
     Public Sub Cargarfrases()
         'Cargamos el idioma del programa.
-        Dim ci As String = My.Application.cfg.Idioma
+        Dim idioma As String = My.Application.cfg.Idioma
         ' An empty setting falls back to Spanish, and any unknown code also lands in Case Else,
         ' which marks Castellano.
-        If String.IsNullOrEmpty(ci) Then ci = "es"
+        If String.IsNullOrEmpty(idioma) Then idioma = "es"
         ' Each case checks one language item and clears the other six, so exactly one stays
         ' marked.
-        Select Case ci
+        Select Case idioma
             Case "en"
                 Me.InglésToolStripMenuItem.Checked = True
                 Me.CastellanoToolStripMenuItem.Checked = False
@@ -192,55 +192,54 @@ Public Class Form1
         End Select
 
         'Idioma de inicio.
-        Dim frases As Cultura.Frases = MisFrases.Form1()
         ' The phrase keys are the control names written as literals, so they do not follow a
         ' rename of the control.
         With MisFrases.Form1
             'Botones
-            Me.Button1.Text = .Obtener("Button1", ci)
+            Me.Button1.Text = .Obtener("Button1", idioma)
             ' This leaves only the prefix in the label; the Vermiip call below puts the IP back.
-            Me.lb_miip.Text = .Obtener("lb_miip", ci)
+            Me.lb_miip.Text = .Obtener("lb_miip", idioma)
 
             'Menús
-            Me.AplicaciónToolStripMenuItem.Text = .Obtener("AplicaciónToolStripMenuItem", ci)
-            Me.MinimizarToolStripMenuItem1.Text = .Obtener("MinimizarToolStripMenuItem1", ci)
-            Me.AyudaToolStripMenuItem.Text = .Obtener("AyudaToolStripMenuItem", ci)
-            Me.SalirToolStripMenuItem.Text = .Obtener("SalirToolStripMenuItem", ci)
-            Me.DocumentaciónToolStripMenuItem.Text = .Obtener("DocumentaciónToolStripMenuItem", ci)
-            Me.ReportarErrorToolStripMenuItem.Text = .Obtener("ReportarErrorToolStripMenuItem", ci)
-            Me.OpcionesToolStripMenuItem.Text = .Obtener("OpcionesToolStripMenuItem", ci)
-            Me.TiempoDeActualizaciónToolStripMenuItem.Text = .Obtener("TiempoDeActualizaciónToolStripMenuItem", ci)
-            Me.AlInicioToolStripMenuItem.Text = .Obtener("AlInicioToolStripMenuItem", ci)
-            Me.IdiomaToolStripMenuItem.Text = .Obtener("IdiomaToolStripMenuItem", ci)
+            Me.AplicaciónToolStripMenuItem.Text = .Obtener("AplicaciónToolStripMenuItem", idioma)
+            Me.MinimizarToolStripMenuItem1.Text = .Obtener("MinimizarToolStripMenuItem1", idioma)
+            Me.AyudaToolStripMenuItem.Text = .Obtener("AyudaToolStripMenuItem", idioma)
+            Me.SalirToolStripMenuItem.Text = .Obtener("SalirToolStripMenuItem", idioma)
+            Me.DocumentaciónToolStripMenuItem.Text = .Obtener("DocumentaciónToolStripMenuItem", idioma)
+            Me.ReportarErrorToolStripMenuItem.Text = .Obtener("ReportarErrorToolStripMenuItem", idioma)
+            Me.OpcionesToolStripMenuItem.Text = .Obtener("OpcionesToolStripMenuItem", idioma)
+            Me.TiempoDeActualizaciónToolStripMenuItem.Text = .Obtener("TiempoDeActualizaciónToolStripMenuItem", idioma)
+            Me.AlInicioToolStripMenuItem.Text = .Obtener("AlInicioToolStripMenuItem", idioma)
+            Me.IdiomaToolStripMenuItem.Text = .Obtener("IdiomaToolStripMenuItem", idioma)
 
-            Me.CastellanoToolStripMenuItem.Text = .Obtener("CastellanoToolStripMenuItem", ci)
-            Me.InglésToolStripMenuItem.Text = .Obtener("InglésToolStripMenuItem", ci)
-            Me.MinimizarToolStripMenuItem.Text = .Obtener("MinimizarToolStripMenuItem", ci)
-            Me.ActualizarDominiosToolStripMenuItem.Text = .Obtener("ActualizarDominiosToolStripMenuItem", ci)
-            Me.IniciarConWindowsToolStripMenuItem.Text = .Obtener("IniciarConWindowsToolStripMenuItem", ci)
-            Me.DesactivadoToolStripMenuItem.Text = .Obtener("DesactivadoToolStripMenuItem", ci)
-            Me.Cada5MinutosToolStripMenuItem.Text = .Obtener("Cada5MinutosToolStripMenuItem", ci)
-            Me.Cada10MinutosToolStripMenuItem.Text = .Obtener("Cada10MinutosToolStripMenuItem", ci)
-            Me.CadaToolStripMenuItem.Text = .Obtener("CadaToolStripMenuItem", ci)
-            Me.Cada60MinutosToolStripMenuItem.Text = .Obtener("Cada60MinutosToolStripMenuItem", ci)
-            Me.DatosToolStripMenuItem.Text = .Obtener("DatosToolStripMenuItem", ci)
-            Me.ClavesAPIToolStripMenuItem.Text = .Obtener("ClavesAPIToolStripMenuItem", ci)
-            Me.DominiosToolStripMenuItem.Text = .Obtener("DominiosToolStripMenuItem", ci)
+            Me.CastellanoToolStripMenuItem.Text = .Obtener("CastellanoToolStripMenuItem", idioma)
+            Me.InglésToolStripMenuItem.Text = .Obtener("InglésToolStripMenuItem", idioma)
+            Me.MinimizarToolStripMenuItem.Text = .Obtener("MinimizarToolStripMenuItem", idioma)
+            Me.ActualizarDominiosToolStripMenuItem.Text = .Obtener("ActualizarDominiosToolStripMenuItem", idioma)
+            Me.IniciarConWindowsToolStripMenuItem.Text = .Obtener("IniciarConWindowsToolStripMenuItem", idioma)
+            Me.DesactivadoToolStripMenuItem.Text = .Obtener("DesactivadoToolStripMenuItem", idioma)
+            Me.Cada5MinutosToolStripMenuItem.Text = .Obtener("Cada5MinutosToolStripMenuItem", idioma)
+            Me.Cada10MinutosToolStripMenuItem.Text = .Obtener("Cada10MinutosToolStripMenuItem", idioma)
+            Me.CadaToolStripMenuItem.Text = .Obtener("CadaToolStripMenuItem", idioma)
+            Me.Cada60MinutosToolStripMenuItem.Text = .Obtener("Cada60MinutosToolStripMenuItem", idioma)
+            Me.DatosToolStripMenuItem.Text = .Obtener("DatosToolStripMenuItem", idioma)
+            Me.ClavesAPIToolStripMenuItem.Text = .Obtener("ClavesAPIToolStripMenuItem", idioma)
+            Me.DominiosToolStripMenuItem.Text = .Obtener("DominiosToolStripMenuItem", idioma)
 
             'Menu idioma
-            Me.AlemánToolStripMenuItem.Text = .Obtener("aleman", ci)
-            Me.FrancésToolStripMenuItem.Text = .Obtener("frances", ci)
-            Me.GallegoToolStripMenuItem.Text = .Obtener("gallego", ci)
-            Me.CatalánToolStripMenuItem.Text = .Obtener("catalan", ci)
-            Me.VascoToolStripMenuItem.Text = .Obtener("vasco", ci)
+            Me.AlemánToolStripMenuItem.Text = .Obtener("aleman", idioma)
+            Me.FrancésToolStripMenuItem.Text = .Obtener("frances", idioma)
+            Me.GallegoToolStripMenuItem.Text = .Obtener("gallego", idioma)
+            Me.CatalánToolStripMenuItem.Text = .Obtener("catalan", idioma)
+            Me.VascoToolStripMenuItem.Text = .Obtener("vasco", idioma)
             'Menu info
-            Me.VersiónToolStripMenuItem.Text = MisFrases.Form1.Obtener("versionn", ci)
+            Me.VersiónToolStripMenuItem.Text = MisFrases.Form1.Obtener("versionn", idioma)
         End With
 
-        Dim Updt As String = My.Application.cfg.UltimaActualizacionDeHosts
+        Dim ultima As String = My.Application.cfg.UltimaActualizacionDeHosts
         ' With no recorded update, Label1 keeps its designer text.
-        If Not String.IsNullOrEmpty(Updt) Then
-            Label1.Text = MisFrases.Form1.Obtener("Label1", My.Application.cfg.Idioma) & Updt
+        If Not String.IsNullOrEmpty(ultima) Then
+            Label1.Text = MisFrases.Form1.Obtener("Label1", My.Application.cfg.Idioma) & ultima
         End If
 
         ' Each language change fetches the IP again. At startup the constructor also fetches it
@@ -255,7 +254,7 @@ Public Class Form1
     ''' Returns True only when at least one domain is enabled. With no domains at all, it shows a
     ''' tray message and opens frmadd. It also sets Button1.Enabled as a side effect.
     ''' </summary>
-    Public Function consincon() As Boolean
+    Public Function HayDominiosHabilitados() As Boolean
         Dim habilitado = True
         If My.Application.MisDominios.Count <= 0 Then
             aplicacion.MostrarMensaje( _
@@ -274,15 +273,15 @@ Public Class Form1
         If habilitado Then
             ' An Ok from the dialog is not enough; the domain list is still scanned for an enabled
             ' entry.
-            Dim sn = False
+            Dim hay = False
             For Each dom As Objetos.Dominio In My.Application.MisDominios
                 If dom.Habilitado = True Then
-                    sn = True
+                    hay = True
                     Exit For
                 End If
             Next
             'asignamos el resultado.
-            habilitado = sn
+            habilitado = hay
         End If
         Button1.Enabled = habilitado
         Return habilitado
@@ -291,8 +290,8 @@ Public Class Form1
 
 #Region "Form control"
     ''' <summary>
-    ''' InitializeComponent must run before any control is touched. consincon runs last, so with no
-    ''' domains the add-domain dialog can appear before this form is shown.
+    ''' InitializeComponent must run before any control is touched. HayDominiosHabilitados runs
+    ''' last, so with no domains the add-domain dialog can appear before this form is shown.
     ''' </summary>
     Public Sub New()
 
@@ -314,7 +313,7 @@ Public Class Form1
         AddHandler DominiosToolStripMenuItem.Click, AddressOf aplicacion.VerDominios
         AddHandler ClavesAPIToolStripMenuItem.Click, AddressOf aplicacion.VerClaves
         AddHandler PictureBox1.DoubleClick, AddressOf aplicacion.visitardond
-        AddHandler VersiónToolStripMenuItem.Click, AddressOf Versionn
+        AddHandler VersiónToolStripMenuItem.Click, AddressOf MostrarVersion
         AddHandler Button1.Click, AddressOf ActualizarAhora
 
         'Mostrar IP.
@@ -357,7 +356,7 @@ Public Class Form1
                     Cada60MinutosToolStripMenuItem.Checked = True
             End Select
             ' Setting Checked in code does not raise DropDownItemClicked, so nothing is saved here
-            ' and IniciarConWIndows is not called.
+            ' and IniciarConWindows is not called.
             IniciarConWindowsToolStripMenuItem.Checked = .IniciarConWindows
             MinimizarToolStripMenuItem.Checked = .IniciarMinimizado
             ActualizarDominiosToolStripMenuItem.Checked = .ActualizarAlIniciar
@@ -365,7 +364,7 @@ Public Class Form1
         'Traducir la aplicación.
         Cargarfrases()
         'Habilitar o desabilitar botones.
-        consincon()
+        HayDominiosHabilitados()
     End Sub
 
     Private Sub Form1_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

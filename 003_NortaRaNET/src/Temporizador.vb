@@ -1,18 +1,15 @@
-Public Class ntemp
+Public Class Temporizador
 
-    Public Class Argus
+    Public Class Argumentos
         Public Dominios As GarsaNor.Objetos.AlmacenDominios
         Public Claves As GarsaNor.Objetos.AlmacenClaves
         Public Minutos As Integer
         Public Sub New()
         End Sub
-        ''' <summary>
-        ''' The arguments must be the store types, or CType throws InvalidCastException.
-        ''' </summary>
-        Public Sub New(ByVal domis As Object, ByVal keys As Object, Optional ByVal minuts As Integer = 60)
-            Me.Dominios = CType(domis, GarsaNor.Objetos.AlmacenDominios)
-            Me.Claves = CType(keys, GarsaNor.Objetos.AlmacenClaves)
-            Me.Minutos = minuts
+        Public Sub New(ByVal dominios As GarsaNor.Objetos.AlmacenDominios, ByVal claves As GarsaNor.Objetos.AlmacenClaves, Optional ByVal minutos As Integer = 60)
+            Me.Dominios = dominios
+            Me.Claves = claves
+            Me.Minutos = minutos
         End Sub
     End Class
 
@@ -44,7 +41,7 @@ Public Class ntemp
         AddHandler bg.DoWork, AddressOf bg_DoWork
         bg.WorkerSupportsCancellation = True
         EnMarcha = True
-        bg.RunWorkerAsync(New ntemp.Argus(My.Application.MisDominios, My.Application.MisClaves, My.Application.cfg.TiempoActualizacion))
+        bg.RunWorkerAsync(New Temporizador.Argumentos(My.Application.MisDominios, My.Application.MisClaves, My.Application.cfg.TiempoActualizacion))
 
     End Sub
     Public Property detente() As Boolean
@@ -61,13 +58,13 @@ Public Class ntemp
         End Set
     End Property
     Private Sub bg_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim arg As ntemp.Argus = CType(e.Argument, Argus)
-        Dim aX As System.ComponentModel.BackgroundWorker = sender
+        Dim arg As Argumentos = e.Argument
+        Dim trabajador As System.ComponentModel.BackgroundWorker = sender
         Dim tiempo As Integer = arg.Minutos * 60
         ' Waits the chosen minutes in one-second sleeps so a cancel request is seen within about a second.
         ' Cancellation is not checked once host updates start.
         For i As Integer = 0 To tiempo - 1
-            If aX.CancellationPending Then
+            If trabajador.CancellationPending Then
                 e.Cancel = True
                 Exit Sub
             End If

@@ -4,25 +4,25 @@ Imports System.IO
 
 Module aplicacion
 
-    Sub aargus()
+    Sub ProcesarArgumentos()
 
         Dim args As String() = Environment.GetCommandLineArgs()
         If args.Length > 1 Then
 
-            Dim ase As String = ""
+            Dim argumentos As String = ""
 
             ' Index 0 is the executable path. The rest is rejoined with spaces, so a file path
             ' that the shell split at its spaces becomes whole again.
             For i As Integer = 0 To args.Length - 1
                 If i = 0 Then Continue For
-                ase += args(i) & " "
+                argumentos += args(i) & " "
             Next
 
-            ase = Trim(ase)
+            argumentos = Trim(argumentos)
             ' If the joined text names an existing file, it is imported. Any other text is treated
             ' as one or more commands.
-            If File.Exists(ase) Then
-                Dim info As New FileInfo(ase)
+            If File.Exists(argumentos) Then
+                Dim info As New FileInfo(argumentos)
                 ' The extension is compared in lowercase and without its dot. Only "xml" gets
                 ' loaded, and every other extension ends argument handling.
                 Dim ext = info.Extension.Replace(".", "").ToLower
@@ -37,14 +37,14 @@ Module aplicacion
             Else
                 ' Several commands can be chained with '#', as in "actualizar#tick 15". Each piece
                 ' must match exactly, so spaces around '#' keep it from matching.
-                If ase.Contains("#") Then
-                    For Each bk As String In ase.Split("#"c)
+                If argumentos.Contains("#") Then
+                    For Each comando As String In argumentos.Split("#"c)
 
-                        ejecutarComando(bk.ToLower)
+                        ejecutarComando(comando.ToLower)
 
                     Next
                 Else
-                    ejecutarComando(ase.ToLower)
+                    ejecutarComando(argumentos.ToLower)
                 End If
             End If
 
@@ -131,7 +131,7 @@ Module aplicacion
 
         My.Application.nfi.ContextMenuStrip = menuico()
 
-        aargus()
+        ProcesarArgumentos()
         asociarextension()
 
     End Sub
@@ -196,24 +196,24 @@ Module aplicacion
     Public Sub Mostrarinfo(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         ' Only the middle mouse button shows the summary balloon.
         If e.Button = System.Windows.Forms.MouseButtons.Middle Then
-            Dim cuentat As Integer = 0
-            For Each entr As Objetos.Dominio In My.Application.MisDominios
-                If entr.Habilitado Then
-                    cuentat += 1
+            Dim habilitados As Integer = 0
+            For Each dominio As Objetos.Dominio In My.Application.MisDominios
+                If dominio.Habilitado Then
+                    habilitados += 1
                 End If
             Next
 
-            Dim idio As String = My.Application.cfg.Idioma
-            Dim fij As Cultura.Frases = MisFrases.Form1()
+            Dim idioma As String = My.Application.cfg.Idioma
+            Dim frases As Cultura.Frases = MisFrases.Form1()
             ' With 3 enabled domains this gives "3" followed by the "domshab" phrase. With none,
             ' it uses "sindomsact".
-            Dim bloqueinfo As String = IIf(cuentat <= 0, fij.Obtener("sindomsact", idio), cuentat & fij.Obtener("domshab", idio)) & vbNewLine
+            Dim bloqueinfo As String = IIf(habilitados <= 0, frases.Obtener("sindomsact", idioma), habilitados & frases.Obtener("domshab", idioma)) & vbNewLine
             ' An interval of 0 selects the "desact" phrase. The interval is passed as {1} for
             ' phrases that use it.
-            Dim bloqueactu As String = String.Format("{0}" & IIf(My.Application.cfg.TiempoActualizacion > 0, fij.Obtener("everymins", idio), fij.Obtener("desact", idio)), fij.Obtener("aact", idio), My.Application.cfg.TiempoActualizacion)
-            Dim textomensaje As String = IIf(String.IsNullOrEmpty(My.Application.cfg.UltimaActualizacionDeHosts), "", fij.Obtener("lastupdt", idio) + My.Application.cfg.UltimaActualizacionDeHosts & vbNewLine) & bloqueinfo & bloqueactu
+            Dim bloqueactu As String = String.Format("{0}" & IIf(My.Application.cfg.TiempoActualizacion > 0, frases.Obtener("everymins", idioma), frases.Obtener("desact", idioma)), frases.Obtener("aact", idioma), My.Application.cfg.TiempoActualizacion)
+            Dim textomensaje As String = IIf(String.IsNullOrEmpty(My.Application.cfg.UltimaActualizacionDeHosts), "", frases.Obtener("lastupdt", idioma) + My.Application.cfg.UltimaActualizacionDeHosts & vbNewLine) & bloqueinfo & bloqueactu
             MostrarMensaje(textomensaje, "NortaRa.NET", ToolTipIcon.Info, 5000)
-            fij = Nothing
+            frases = Nothing
         End If
     End Sub
 
@@ -261,8 +261,8 @@ Module aplicacion
         Dim separador2 As New ToolStripSeparator
         Dim accion4 As New ToolStripMenuItem
         Dim accion5 As New ToolStripMenuItem
-        Dim idicon As String = My.Application.cfg.Idioma
-        Dim fici As Cultura.Frases = MisFrases.icono()
+        Dim idioma As String = My.Application.cfg.Idioma
+        Dim frases As Cultura.Frases = MisFrases.icono()
         ' Menu order: update, show, separator, documentation, copy IP, separator, exit.
         micontextmnu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {accion5, accion1, separador1, accion2, accion3, separador2, accion4})
         micontextmnu.Name = "ContextMenuStrip1"
@@ -271,11 +271,11 @@ Module aplicacion
         accion1.Name = "MostrarToolStripMenuItem"
         accion1.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Up), System.Windows.Forms.Keys)
         accion1.Size = New System.Drawing.Size(164, 22)
-        accion1.Text = fici.Obtener("MostrarToolStripMenuItem", idicon)
+        accion1.Text = frases.Obtener("MostrarToolStripMenuItem", idioma)
         accion5.Name = "MostrarToolStripMenuItem"
         accion5.ShortcutKeys = System.Windows.Forms.Keys.F5
         accion5.Size = New System.Drawing.Size(164, 22)
-        accion5.Text = fici.Obtener("ActualizarDominiosToolStripMenuItem", idicon)
+        accion5.Text = frases.Obtener("ActualizarDominiosToolStripMenuItem", idioma)
 
         separador1.Name = "ToolStripSeparator2"
         separador1.Size = New System.Drawing.Size(161, 6)
@@ -283,19 +283,19 @@ Module aplicacion
         accion2.Name = "DocumentaciónToolStripMenuItem1"
         accion2.ShortcutKeys = System.Windows.Forms.Keys.F1
         accion2.Size = New System.Drawing.Size(164, 22)
-        accion2.Text = fici.Obtener("DocumentaciónToolStripMenuItem1", idicon)
+        accion2.Text = frases.Obtener("DocumentaciónToolStripMenuItem1", idioma)
 
         accion3.Name = "CopiarIPToolStripMenuItem"
         accion3.Size = New System.Drawing.Size(164, 22)
-        accion3.Text = fici.Obtener("CopiarIPToolStripMenuItem", idicon)
+        accion3.Text = frases.Obtener("CopiarIPToolStripMenuItem", idioma)
 
         separador2.Name = "ToolStripSeparator3"
         separador2.Size = New System.Drawing.Size(161, 6)
         accion4.Name = "SalirToolStripMenuItem1"
         accion4.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
         accion4.Size = New System.Drawing.Size(164, 22)
-        accion4.Text = fici.Obtener("SalirToolStripMenuItem1", idicon)
-        fici = Nothing
+        accion4.Text = frases.Obtener("SalirToolStripMenuItem1", idioma)
+        frases = Nothing
         AddHandler accion5.Click, AddressOf Actualizar
         AddHandler accion4.Click, AddressOf Salir
         AddHandler accion1.Click, AddressOf Maximizar
@@ -306,11 +306,11 @@ Module aplicacion
     End Function
 
     Public Sub HostsActualizados()
-        Dim fij As Cultura.Frases = MisFrases.Form1()
-        Dim idi As String = My.Application.cfg.Idioma
-        MostrarMensaje(fij.Obtener("allhostup", idi), fij.Obtener("domsactu", idi))
-        Form1.Label1.Text = fij.Obtener("lastupdt", idi) & DateTime.Now.ToString
-        fij = Nothing
+        Dim frases As Cultura.Frases = MisFrases.Form1()
+        Dim idioma As String = My.Application.cfg.Idioma
+        MostrarMensaje(frases.Obtener("allhostup", idioma), frases.Obtener("domsactu", idioma))
+        Form1.Label1.Text = frases.Obtener("lastupdt", idioma) & DateTime.Now.ToString
+        frases = Nothing
         ' The time is stored as text in the current culture's format. Config is saved right away
         ' so it survives a crash.
         My.Application.cfg.UltimaActualizacionDeHosts = DateTime.Now.ToString
@@ -320,12 +320,12 @@ Module aplicacion
 
     Public Sub HostActualizado(ByVal host As String, ByVal ok As Boolean, ByVal mensaje As String)
         If Not ok Then
-            Dim idi As String = My.Application.cfg.Idioma
-            Dim fij As Cultura.Frases = MisFrases.Form1()
+            Dim idioma As String = My.Application.cfg.Idioma
+            Dim frases As Cultura.Frases = MisFrases.Form1()
             ' In the "noupdt" phrase, {0} becomes a line break and {1} the error text. In the
             ' title, {0} is the host.
-            MostrarMensaje(fij.Obtener("noupdt", idi).Replace("{1}", mensaje).Replace("{0}", vbNewLine), fij.Obtener("noupdtit", idi).Replace("{0}", host))
-            fij = Nothing
+            MostrarMensaje(frases.Obtener("noupdt", idioma).Replace("{1}", mensaje).Replace("{0}", vbNewLine), frases.Obtener("noupdtit", idioma).Replace("{0}", host))
+            frases = Nothing
         End If
     End Sub
 
@@ -357,7 +357,7 @@ Module aplicacion
         Form1.Focus()
     End Sub
 
-    Public Sub IniciarConWIndows(ByVal si As Boolean)
+    Public Sub IniciarConWindows(ByVal si As Boolean)
         Funciones.Acciones.IWindows(My.Application.Info.AssemblyName, si)
 
     End Sub
@@ -384,7 +384,7 @@ Module aplicacion
 
             If tm > 0 Then
                 ' Each start creates a new timer and attaches the handler to that instance.
-                .Temporizador = New ntemp
+                .Temporizador = New Temporizador
                 AddHandler .Temporizador.Actualizado, AddressOf HostsActualizados
                 .Temporizador.Comenzar()
 
@@ -393,28 +393,26 @@ Module aplicacion
     End Sub
 
     Public Function ObtenerCredenciales() As Objetos.ApiKey
-        Dim micredencial As New Objetos.ApiKey
-        Dim idio As String = My.Application.cfg.Idioma
-        Dim id As String = InputBox(MisFrases.Form1().Obtener("addkey1", idio), MisFrases.Form1().Obtener("addkey2", idio))
-        Dim key As String = InputBox(MisFrases.Form1().Obtener("addkey3", idio), MisFrases.Form1().Obtener("addkey4", idio), MisFrases.Form1().Obtener("addkey5", idio))
-        micredencial = New Objetos.ApiKey(key, id)
-        Return micredencial
+        Dim idioma As String = My.Application.cfg.Idioma
+        Dim id As String = InputBox(MisFrases.Form1().Obtener("addkey1", idioma), MisFrases.Form1().Obtener("addkey2", idioma))
+        Dim key As String = InputBox(MisFrases.Form1().Obtener("addkey3", idioma), MisFrases.Form1().Obtener("addkey4", idioma), MisFrases.Form1().Obtener("addkey5", idioma))
+        Return New Objetos.ApiKey(key, id)
     End Function
 
     Public Sub Actualizar()
         If Not My.Computer.Network.IsAvailable Then
             Dim idioma = My.Application.cfg.Idioma
-            Dim fij As Cultura.Frases = MisFrases.icono()
-            MostrarMensaje(fij.Obtener("sinconexion", idioma), fij.Obtener("sinconexiont", idioma), ToolTipIcon.Warning, 5000)
-            fij = Nothing
+            Dim frases As Cultura.Frases = MisFrases.icono()
+            MostrarMensaje(frases.Obtener("sinconexion", idioma), frases.Obtener("sinconexiont", idioma), ToolTipIcon.Warning, 5000)
+            frases = Nothing
         Else
             ' Each enabled domain is updated with the key found by its CredencialesID. Failures
             ' are reported per host through HostActualizado.
             For Each dm As Objetos.Dominio In My.Application.MisDominios
                 If dm.Habilitado Then
-                    Dim actua As New GarsaNor.ActualizartHost(dm, My.Application.MisClaves.Obtener(dm.CredencialesID))
-                    AddHandler actua.Actualizado, AddressOf HostActualizado
-                    actua.Actualizar()
+                    Dim actualizador As New GarsaNor.ActualizartHost(dm, My.Application.MisClaves.Obtener(dm.CredencialesID))
+                    AddHandler actualizador.Actualizado, AddressOf HostActualizado
+                    actualizador.Actualizar()
                 End If
             Next
             ' The "all updated" notice and timestamp are set once after the loop, whatever the
@@ -449,35 +447,34 @@ Module aplicacion
     End Sub
 
     Public Sub renovarIpLocal()
-        Dim rn As String = Funciones.Acciones.RenovarIPLocal()
-        MostrarMensaje(rn, MisFrases.Form1().Obtener("iprentit", My.Application.cfg.Idioma), ToolTipIcon.None, 5000)
+        Dim resultado As String = Funciones.Acciones.RenovarIPLocal()
+        MostrarMensaje(resultado, MisFrases.Form1().Obtener("iprentit", My.Application.cfg.Idioma), ToolTipIcon.None, 5000)
     End Sub
 
     Public Sub ExportarDominios()
-        Dim dominiosvar As String = ""
+        Dim texto As String = ""
         For Each dm As Objetos.Dominio In My.Application.MisDominios
             ' One host per line, with a line break after the last one too.
-            dominiosvar += dm.Host & vbNewLine
+            texto += dm.Host & vbNewLine
         Next
-        Dim idio As String = My.Application.cfg.Idioma
-        Dim ar As String = ""
+        Dim idioma As String = My.Application.cfg.Idioma
         Dim save As New SaveFileDialog
         save.Filter = "TXT|*.txt"
         save.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
         save.OverwritePrompt = True
-        save.Title = MisFrases.Form1().Obtener("exportit", idio)
-        Dim bu As DialogResult = save.ShowDialog()
+        save.Title = MisFrases.Form1().Obtener("exportit", idioma)
+        Dim respuesta As DialogResult = save.ShowDialog()
         ' Either OK or Yes counts as accepting the save.
-        If bu = DialogResult.OK Or bu = DialogResult.Yes Then
-            Dim archw As New StreamWriter(save.FileName)
+        If respuesta = DialogResult.OK Or respuesta = DialogResult.Yes Then
+            Dim escritor As New StreamWriter(save.FileName)
             Try
-                archw.Write(dominiosvar)
+                escritor.Write(texto)
             Catch ex As Exception
-                MostrarMensaje("Error :" & ex.Message, MisFrases.Form1().Obtener("exportit", idio), ToolTipIcon.Error)
+                MostrarMensaje("Error :" & ex.Message, MisFrases.Form1().Obtener("exportit", idioma), ToolTipIcon.Error)
             End Try
             ' The writer is closed whether or not the write failed. A failure is shown as a
             ' balloon.
-            archw.Close()
+            escritor.Close()
         End If
 
     End Sub
@@ -488,34 +485,33 @@ Module aplicacion
     ''' </summary>
     Public Sub CargarArchivo(ByVal ruta As String)
         If File.Exists(ruta) Then
-            Dim acepto As Boolean = True
-            Dim acepto2 As Boolean = True
-            Dim acepto3 As Boolean = True
-            Dim acep As Boolean = True
-            Dim cjuncf As New Config.Configuracion
-            Dim csmj As New Objetos.AlmacenDominios
-            Dim ckoc As New Objetos.AlmacenClaves
+            Dim esConfiguracion As Boolean = True
+            Dim sonDominios As Boolean = True
+            Dim sonClaves As Boolean = True
+            Dim configuracion As New Config.Configuracion
+            Dim dominios As New Objetos.AlmacenDominios
+            Dim claves As New Objetos.AlmacenClaves
             Try
-                cjuncf = New Config.Configuracion(ruta)
+                configuracion = New Config.Configuracion(ruta)
             Catch ex As Exception
-                acepto = False
+                esConfiguracion = False
             End Try
 
-            If Not acepto Then
+            If Not esConfiguracion Then
                 Try
-                    csmj = New Objetos.AlmacenDominios(ruta)
+                    dominios = New Objetos.AlmacenDominios(ruta)
                 Catch ex As Exception
-                    acepto2 = False
+                    sonDominios = False
                 End Try
 
-                If Not acepto2 Then
+                If Not sonDominios Then
                     Try
-                        ckoc = New Objetos.AlmacenClaves(ruta)
+                        claves = New Objetos.AlmacenClaves(ruta)
                     Catch ex As Exception
-                        acepto3 = False
+                        sonClaves = False
                     End Try
 
-                    If Not acepto3 Then
+                    If Not sonClaves Then
                         Exit Sub
                     End If
 
@@ -523,22 +519,22 @@ Module aplicacion
 
             End If
 
-            If acepto Then
+            If esConfiguracion Then
                 ' A config file replaces the current settings.
                 My.Application.cfg.Cargar(ruta)
-            ElseIf acepto2 Then
-                For Each ts As Objetos.Dominio In csmj
+            ElseIf sonDominios Then
+                For Each dominio As Objetos.Dominio In dominios
                     ' Only entries not already present are added, so importing the same file twice
                     ' adds no duplicates. The merged lists reach disk only when GuardarDatos runs,
                     ' as on exit.
-                    If Not My.Application.MisDominios.Contains(ts) Then
-                        My.Application.MisDominios.Add(ts)
+                    If Not My.Application.MisDominios.Contains(dominio) Then
+                        My.Application.MisDominios.Add(dominio)
                     End If
                 Next
-            ElseIf acepto3 Then
-                For Each ts As Objetos.ApiKey In ckoc
-                    If Not My.Application.MisClaves.Contains(ts) Then
-                        My.Application.MisClaves.Add(ts)
+            ElseIf sonClaves Then
+                For Each clave As Objetos.ApiKey In claves
+                    If Not My.Application.MisClaves.Contains(clave) Then
+                        My.Application.MisClaves.Add(clave)
                     End If
                 Next
             Else

@@ -12,14 +12,14 @@ Public Class frmadd
 
     ''' Añadir una nueva clave API, como frmclaves.Añadir, y elegirla
     Public Sub AñadirClave()
-        Dim ac As Objetos.ApiKey = aplicacion.ObtenerCredenciales
+        Dim nueva As Objetos.ApiKey = aplicacion.ObtenerCredenciales
         ' An empty user name or key cancels the add, and nothing is stored or saved.
-        If (String.IsNullOrEmpty(ac.UserName) Or String.IsNullOrEmpty(ac.Clave)) Then Exit Sub
+        If (String.IsNullOrEmpty(nueva.UserName) Or String.IsNullOrEmpty(nueva.Clave)) Then Exit Sub
 
-        My.Application.MisClaves.Add(ac)
+        My.Application.MisClaves.Add(nueva)
         aplicacion.GuardarDatos()
         ListarClaves()
-        ComboBox1.SelectedItem = ac
+        ComboBox1.SelectedItem = nueva
     End Sub
 
     ''' Añade el dominio con la clave elegida, habilitado, y cierra con OK
@@ -35,10 +35,10 @@ Public Class frmadd
             Exit Sub
         End If
 
-        Dim domi As New Objetos.Dominio(host)
-        domi.AsignarCredenciales(CType(ComboBox1.SelectedItem, Objetos.ApiKey))
-        domi.Habilitar(True)
-        My.Application.MisDominios.Add(domi)
+        Dim dominio As New Objetos.Dominio(host)
+        dominio.AsignarCredenciales(CType(ComboBox1.SelectedItem, Objetos.ApiKey))
+        dominio.Habilitar(True)
+        My.Application.MisDominios.Add(dominio)
         aplicacion.GuardarDatos()
         DialogResult = DialogResult.OK
     End Sub

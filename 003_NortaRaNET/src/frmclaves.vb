@@ -5,25 +5,24 @@ Public Class frmclaves
 
 
     ''' Listar clave API
-    Public Sub ListarClave(ByVal key As Object)
-        Dim nx As GarsaNor.Objetos.ApiKey = key
-        Dim li As New ListViewItem
-        li.Text = nx.UserName
+    Public Sub ListarClave(ByVal clave As GarsaNor.Objetos.ApiKey)
+        Dim fila As New ListViewItem
+        fila.Text = clave.UserName
         ' The sub-item order must match the columns: user name first, then API key.
-        li.SubItems.Add(nx.Clave)
-        li.Tag = nx
-        ListView1.Items.Add(li)
+        fila.SubItems.Add(clave.Clave)
+        fila.Tag = clave
+        ListView1.Items.Add(fila)
     End Sub
 
     ''' Añadir clave API
     Public Sub Añadir()
-        Dim ac As GarsaNor.Objetos.ApiKey = aplicacion.ObtenerCredenciales
+        Dim nueva As GarsaNor.Objetos.ApiKey = aplicacion.ObtenerCredenciales
         ' An empty user name or key cancels the add, and nothing is stored or saved.
-        If (String.IsNullOrEmpty(ac.UserName) Or String.IsNullOrEmpty(ac.Clave)) Then Exit Sub
+        If (String.IsNullOrEmpty(nueva.UserName) Or String.IsNullOrEmpty(nueva.Clave)) Then Exit Sub
 
-        My.Application.MisClaves.Add(ac)
+        My.Application.MisClaves.Add(nueva)
         aplicacion.GuardarDatos()
-        ListarClave(ac)
+        ListarClave(nueva)
 
     End Sub
 
@@ -31,23 +30,22 @@ Public Class frmclaves
 
         ' Elimina todos los elementos del ListView
         ListView1.Items.Clear()
-        Dim nx As GarsaNor.Objetos.ApiKey
-        For Each nx In My.Application.MisClaves
-            ListarClave(nx)
+        For Each clave As GarsaNor.Objetos.ApiKey In My.Application.MisClaves
+            ListarClave(clave)
         Next
 
     End Sub
 
     Public Sub Quitar()
-        Dim ls As New List(Of Objetos.ApiKey)
-        Dim li As ListViewItem
+        Dim seleccion As New List(Of Objetos.ApiKey)
+        Dim fila As ListViewItem
 
         ' Each row keeps its own stored key in Tag, so two keys with the same user name are told
         ' apart.
-        For Each li In ListView1.SelectedItems
-            For Each nx As Objetos.ApiKey In My.Application.MisClaves
-                If nx Is li.Tag Then
-                    ls.Add(nx)
+        For Each fila In ListView1.SelectedItems
+            For Each clave As Objetos.ApiKey In My.Application.MisClaves
+                If clave Is fila.Tag Then
+                    seleccion.Add(clave)
                     Exit For
                 End If
             Next
@@ -55,8 +53,8 @@ Public Class frmclaves
 
         ' Removal is kept out of the scan above so that MisClaves is not changed while it is being
         ' enumerated.
-        For i As Integer = 0 To ls.Count - 1
-            My.Application.MisClaves.Remove(ls.Item(i))
+        For i As Integer = 0 To seleccion.Count - 1
+            My.Application.MisClaves.Remove(seleccion.Item(i))
         Next
 
         aplicacion.GuardarDatos()
@@ -68,15 +66,15 @@ Public Class frmclaves
 
     Private Sub frmclaves_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Retranscripción de mensajes
-        Dim alng As String = My.Application.cfg.Idioma
+        Dim idioma As String = My.Application.cfg.Idioma
         With MisFrases.frmclaves
-            ColumnHeader1.Text = .Obtener("ColumnHeader1", alng)
-            ColumnHeader2.Text = .Obtener("ColumnHeader2", alng)
-            Me.Text = .Obtener("titulo", alng)
-            bt_remv.Text = .Obtener("bt_remv", alng)
-            bt_remv.ToolTipText = .Obtener("bt_remv", alng)
-            bt_add.Text = .Obtener("bt_add", alng)
-            bt_add.ToolTipText = .Obtener("bt_add", alng)
+            ColumnHeader1.Text = .Obtener("ColumnHeader1", idioma)
+            ColumnHeader2.Text = .Obtener("ColumnHeader2", idioma)
+            Me.Text = .Obtener("titulo", idioma)
+            bt_remv.Text = .Obtener("bt_remv", idioma)
+            bt_remv.ToolTipText = .Obtener("bt_remv", idioma)
+            bt_add.Text = .Obtener("bt_add", idioma)
+            bt_add.ToolTipText = .Obtener("bt_add", idioma)
         End With
         '-----------------------
         Me.Icon = Welronor.Recursos.ObtenerIcono
@@ -90,7 +88,7 @@ Public Class frmclaves
 
     End Sub
 
-    Public Sub botnoesactivos()
+    Public Sub ActivarBotones()
         ' Remove stays enabled only while at least one row is selected. It starts disabled in the
         ' designer.
         If ListView1.SelectedItems.Count > 0 Then
@@ -101,7 +99,7 @@ Public Class frmclaves
     End Sub
 
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
-        botnoesactivos()
+        ActivarBotones()
     End Sub
 
 End Class

@@ -1,41 +1,41 @@
 Public Class frmdom
     Sub Añadir()
-        Dim mas As New frmadd
+        Dim formulario As New frmadd
 
-        Dim r As MsgBoxResult = mas.ShowDialog
+        Dim resultado As MsgBoxResult = formulario.ShowDialog
 
         ' The dialog result is compared as MsgBoxResult. DialogResult.OK and MsgBoxResult.Ok share
         ' the value 1.
-        If r = MsgBoxResult.Ok Then
+        If resultado = MsgBoxResult.Ok Then
             Listar()
         End If
 
     End Sub
 
     Sub Quitar()
-        Dim domi As GarsaNor.Objetos.Dominio = Nothing
+        Dim dominio As GarsaNor.Objetos.Dominio = Nothing
         For Each x In My.Application.MisDominios
             If x.Host = ListView1.SelectedItems(0).Text Then
-                domi = x
+                dominio = x
                 Exit For
             End If
         Next
 
         ' Nothing is saved or refreshed when no domain matches the selected host.
-        If Not domi Is Nothing Then
-            My.Application.MisDominios.Remove(domi)
+        If Not dominio Is Nothing Then
+            My.Application.MisDominios.Remove(dominio)
             aplicacion.GuardarDatos()
             Listar()
         End If
     End Sub
 
     Sub Editar()
-        Dim mas As New frmadd
-        mas.TextBox1.Text = ListView1.SelectedItems(0).Text
-        Dim domi As GarsaNor.Objetos.Dominio = Nothing
+        Dim formulario As New frmadd
+        formulario.TextBox1.Text = ListView1.SelectedItems(0).Text
+        Dim dominio As GarsaNor.Objetos.Dominio = Nothing
         For Each x In My.Application.MisDominios
             If x.Host = ListView1.SelectedItems(0).Text Then
-                domi = x
+                dominio = x
                 Exit For
             End If
         Next
@@ -43,25 +43,25 @@ Public Class frmdom
 
         ' The entry is taken out before the dialog opens and is added back only on cancel, where
         ' it goes to the end of the list. On Ok the old entry stays removed.
-        My.Application.MisDominios.Remove(domi)
+        My.Application.MisDominios.Remove(dominio)
 
-        Dim r As MsgBoxResult = mas.ShowDialog
+        Dim resultado As MsgBoxResult = formulario.ShowDialog
 
-        If r = MsgBoxResult.Ok Then
+        If resultado = MsgBoxResult.Ok Then
             Listar()
         Else
 
-            My.Application.MisDominios.Add(domi)
+            My.Application.MisDominios.Add(dominio)
         End If
 
     End Sub
 
     ''' <summary>
-    ''' Each of these handlers reads SelectedItems(0). botnoesactivos keeps the buttons disabled
+    ''' Each of these handlers reads SelectedItems(0). ActivarBotones keeps the buttons disabled
     ''' while nothing is selected.
     ''' </summary>
     Sub Deshabilitar()
-        Dim sidominio As Boolean = False
+        Dim hayHabilitado As Boolean = False
         ' There is no early exit because the loop also checks whether any domain is still enabled.
         ' That result sets Form1.Button1.
         For Each x In My.Application.MisDominios
@@ -71,11 +71,11 @@ Public Class frmdom
                 End If
             End If
             If x.Habilitado Then
-                sidominio = True
+                hayHabilitado = True
             End If
         Next
         If Not Form1 Is Nothing Then
-            Form1.Button1.Enabled = sidominio
+            Form1.Button1.Enabled = hayHabilitado
         End If
         Listar()
     End Sub
@@ -102,32 +102,31 @@ Public Class frmdom
 
     End Sub
 
-    Sub ListarDom(ByVal domi As Object)
-        Dim objocv = CType(domi, GarsaNor.Objetos.Dominio)
-        Dim litem As New ListViewItem
-        litem.Text = objocv.Host
+    Sub ListarDom(ByVal dominio As GarsaNor.Objetos.Dominio)
+        Dim fila As New ListViewItem
+        fila.Text = dominio.Host
         ' Subitems go in column order: enabled state, then CredencialesID under ColumnHeader2.
-        litem.SubItems.Add(IIf(objocv.Habilitado, "Si", "No"))
-        litem.SubItems.Add(objocv.CredencialesID)
-        ListView1.Items.Add(litem)
+        fila.SubItems.Add(IIf(dominio.Habilitado, "Si", "No"))
+        fila.SubItems.Add(dominio.CredencialesID)
+        ListView1.Items.Add(fila)
     End Sub
 
 
-    Sub verweb()
-        Dim domi As String = ListView1.SelectedItems(0).Text
+    Sub VerWeb()
+        Dim dominio As String = ListView1.SelectedItems(0).Text
         Dim ok As Boolean = True
         Try
             ' A failed ping or an exception leaves ok False. The browser opens only after a ping
             ' succeeds.
-            ok = My.Computer.Network.Ping(domi)
+            ok = My.Computer.Network.Ping(dominio)
             If ok Then
-                Process.Start("http://" & domi)
+                Process.Start("http://" & dominio)
             End If
         Catch ex As Exception
             ok = False
         End Try
         If Not ok Then
-            aplicacion.MostrarMensaje("No se puede acceder en este momento a la web " & domi & vbNewLine, "Ping fallido", ToolTipIcon.Error, 3000)
+            aplicacion.MostrarMensaje("No se puede acceder en este momento a la web " & dominio & vbNewLine, "Ping fallido", ToolTipIcon.Error, 3000)
         End If
 
     End Sub
@@ -170,16 +169,16 @@ Public Class frmdom
 
         Listar()
         ' Button states are set from the fresh list before the click handlers are attached.
-        botnoesactivos()
+        ActivarBotones()
         AddHandler bt_remv.Click, AddressOf Quitar
         AddHandler bt_add.Click, AddressOf Añadir
         AddHandler bt_des.Click, AddressOf Deshabilitar
         AddHandler bt_hab.Click, AddressOf Habilitar
         AddHandler bt_Edt.Click, AddressOf Editar
-        AddHandler bt_ver.Click, AddressOf verweb
+        AddHandler bt_ver.Click, AddressOf VerWeb
     End Sub
 
-    Sub botnoesactivos()
+    Sub ActivarBotones()
         If ListView1.SelectedItems.Count > 0 Then
             bt_Edt.Enabled = True
             bt_remv.Enabled = True
@@ -204,6 +203,6 @@ Public Class frmdom
     End Sub
 
     Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView1.SelectedIndexChanged
-        botnoesactivos()
+        ActivarBotones()
     End Sub
 End Class

@@ -1,17 +1,17 @@
 Imports GarsaNor.Cultura
 
 Public Class frmrep
-    Private Loquees As String = My.Application.cfg.Idioma
+    Private IdiomaElegido As String = My.Application.cfg.Idioma
     Public Sub New()
 
         ' Llamada necesaria para inicializar el Diseñador de Windows Forms.
         Me.InitializeComponent()
-        Dim Se As GarsaNor.Cultura.Frases
+        Dim frases As GarsaNor.Cultura.Frases
         Dim Idioma As String = My.Application.cfg.Idioma
         ' An empty setting falls back to Spanish.
         If String.IsNullOrEmpty(Idioma) = True Then Idioma = "es"
-        Se = MisFrases.frmrep
-        For Each Frase As GarsaNor.Cultura.Frase In Se
+        frases = MisFrases.frmrep
+        For Each Frase As GarsaNor.Cultura.Frase In frases
             For Each ctrl As Control In Me.Controls
                 If ctrl.Name = Frase.Id Then ctrl.Text = IIf(Idioma = "es", Frase.ES, Frase.EN) : Exit For
             Next
@@ -22,7 +22,7 @@ Public Class frmrep
     End Sub
     Private Sub frmrep_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Icon = GarsaNor.Welronor.Recursos.ObtenerIcono()
-        Label3.Text = MisFrases.frmrep.Obtener("Label3", Loquees)
+        Label3.Text = MisFrases.frmrep.Obtener("Label3", IdiomaElegido)
     End Sub
 
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
@@ -39,18 +39,18 @@ Public Class frmrep
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Uses the first stored key's user name, or the Windows user name when no keys exist.
-        Dim Usuario As String = CStr(If(My.Application.MisClaves.Count > 0, My.Application.MisClaves.Item(0).UserName, Environment.UserName))
+        Dim Usuario As String = If(My.Application.MisClaves.Count > 0, My.Application.MisClaves.Item(0).UserName, Environment.UserName)
         ' Only the exact text "TelvoRo" sends the report to the registrar. Any other combo
         ' text, including text the user types in, goes to the author.
-        GarsaNor.Funciones.Acciones.Reportar(TextBox1.Text, Usuario, IIf(ComboBox1.Text = "TelvoRo", True, False))
+        GarsaNor.Funciones.Acciones.Reportar(TextBox1.Text, Usuario, ComboBox1.Text = "TelvoRo")
         Close()
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         If ComboBox1.Text = "TelvoRo" Then
-            Label1.Text = MisFrases.frmrep.Obtener("Label1_2", Loquees)
+            Label1.Text = MisFrases.frmrep.Obtener("Label1_2", IdiomaElegido)
         Else
-            Label1.Text = MisFrases.frmrep.Obtener("Label1", Loquees)
+            Label1.Text = MisFrases.frmrep.Obtener("Label1", IdiomaElegido)
         End If
     End Sub
 End Class

@@ -29,7 +29,7 @@ Namespace My
         Public MisDominios As New GarsaNor.Objetos.AlmacenDominios
         Public MisClaves As New GarsaNor.Objetos.AlmacenClaves
         Public cfg As New GarsaNor.Config.Configuracion
-        Public Temporizador As New ntemp
+        Public Temporizador As New Temporizador
 
         Public WithEvents nfi As New NotifyIcon
 
