@@ -10,8 +10,8 @@ Public Class Form1
         iniciar()
     End Sub
     Sub iniciar()
-        Dim actx As actsvc.actmanif = buscar()
-        If actx IsNot Nothing AndAlso actx.Version <> "0.0.0.0" Then
+        Dim manifiesto As actsvc.actmanif = buscar()
+        If manifiesto IsNot Nothing AndAlso manifiesto.Version <> "0.0.0.0" Then
             Dim info() As String = comandos()
             Visible = True
             WindowState = FormWindowState.Normal
@@ -20,14 +20,14 @@ Public Class Form1
             lb_estado.Text = "Descargando componentes.."
             'd---- 
             Label8.Text = info(1)
-            Label3.Text = actx.Version
-            WebBrowser1.DocumentText = actx.Cambios.Replace("-", "<br />")
+            Label3.Text = manifiesto.Version
+            WebBrowser1.DocumentText = manifiesto.Cambios.Replace("-", "<br />")
             Button1.Enabled = True
             ProgressBar1.Visible = True
             ProgressBar1.Value = 0
             'd---- 
             ' Under Mono, Visible = True inside Load raises Load again, which has already started the download.
-            If Not bg.IsBusy Then bg.RunWorkerAsync(New argus(actx, info))
+            If Not bg.IsBusy Then bg.RunWorkerAsync(New ArgumentosDescarga(manifiesto, info))
         Else
             End
         End If
@@ -47,8 +47,7 @@ Public Class Form1
                     cmds += arg(i) & " "
                 Next
                 cmds = Trim(cmds)
-                Dim ayudante() As String = cmds.Split("#"c)
-                Return ayudante
+                Return cmds.Split("#"c)
             End If
         End If
         Return Nothing
@@ -71,21 +70,21 @@ Public Class Form1
         actual.Nombre = ""
         actual.Version = "0.0.0.0"
 
-        Dim co() As String = comandos()
-        If co IsNot Nothing Then
-            If co(co.Length - 2).Contains("file:") Then
-                Dim pq As New actsvc.Paquete
-                Dim file As String = co(co.Length - 2).Split(New Char() {":"c}, 2)(1)
-                Dim fs As New IO.FileStream(file, IO.FileMode.Open)
-                Dim de As New Xml.Serialization.XmlSerializer(pq.GetType)
+        Dim comandosInicio() As String = comandos()
+        If comandosInicio IsNot Nothing Then
+            If comandosInicio(comandosInicio.Length - 2).Contains("file:") Then
+                Dim paquete As New actsvc.Paquete
+                Dim rutaPaquete As String = comandosInicio(comandosInicio.Length - 2).Split(New Char() {":"c}, 2)(1)
+                Dim fs As New IO.FileStream(rutaPaquete, IO.FileMode.Open)
+                Dim serializador As New Xml.Serialization.XmlSerializer(paquete.GetType)
                 Try
-                    pq = DirectCast(de.Deserialize(fs), actsvc.Paquete)
+                    paquete = DirectCast(serializador.Deserialize(fs), actsvc.Paquete)
                 Catch ex As Exception
                     fs.Close()
                     Return Nothing
                 End Try
                 fs.Close()
-                Dim p() As Process = Process.GetProcessesByName(pq.Manifiesto.Nombre)
+                Dim p() As Process = Process.GetProcessesByName(paquete.Manifiesto.Nombre)
                 If p.Length > 0 Then
                     For i As Integer = 0 To p.Length - 1
                         p(i).Kill()
@@ -93,47 +92,47 @@ Public Class Form1
                     Next
                 End If
                 '---------------------
-                Dim pd As String = co(2) & "\" & co(1)
-                If Not IO.Directory.Exists(pd) Then
-                    IO.Directory.CreateDirectory(pd)
+                Dim carpetaAnterior As String = comandosInicio(2) & "\" & comandosInicio(1)
+                If Not IO.Directory.Exists(carpetaAnterior) Then
+                    IO.Directory.CreateDirectory(carpetaAnterior)
                 End If
                 '-----pasar anterior----
-                Dim dd As New IO.DirectoryInfo(co(2))
-                Dim lisd As IO.FileInfo() = dd.GetFiles("*.*", IO.SearchOption.TopDirectoryOnly)
-                For i As Integer = 0 To lisd.Length - 1
-                    Dim arcd As IO.FileInfo = lisd(i)
-                    Dim stsb() As String = New String() {"NortaRa.NET.exe", "GarsaNor.dll"}
-                    For Each ee As String In stsb
-                        If arcd.Name = ee Then
-                            Dim newp As String = pd & "\" & arcd.Name
-                            If IO.File.Exists(newp) Then
-                                IO.File.Delete(newp)
+                Dim carpeta As New IO.DirectoryInfo(comandosInicio(2))
+                Dim archivos As IO.FileInfo() = carpeta.GetFiles("*.*", IO.SearchOption.TopDirectoryOnly)
+                For i As Integer = 0 To archivos.Length - 1
+                    Dim archivo As IO.FileInfo = archivos(i)
+                    Dim aMover() As String = New String() {"NortaRa.NET.exe", "GarsaNor.dll"}
+                    For Each nombre As String In aMover
+                        If archivo.Name = nombre Then
+                            Dim nuevaRuta As String = carpetaAnterior & "\" & archivo.Name
+                            If IO.File.Exists(nuevaRuta) Then
+                                IO.File.Delete(nuevaRuta)
                             End If
-                            arcd.MoveTo(newp)
+                            archivo.MoveTo(nuevaRuta)
                         End If
                     Next
                 Next
-                For Each file1 As actsvc.Archivo In pq.Archivos
-                    If String.IsNullOrEmpty(file1.Nombre) Or String.IsNullOrEmpty(file1.Contenido) Then
+                For Each archivoNuevo As actsvc.Archivo In paquete.Archivos
+                    If String.IsNullOrEmpty(archivoNuevo.Nombre) Or String.IsNullOrEmpty(archivoNuevo.Contenido) Then
                         Continue For
                     End If
-                    Dim doc As Byte() = Convert.FromBase64String(file1.Contenido)
-                    Dim destino As String = rutaDestino(co(2), file1.Nombre)
+                    Dim contenido As Byte() = Convert.FromBase64String(archivoNuevo.Contenido)
+                    Dim destino As String = rutaDestino(comandosInicio(2), archivoNuevo.Nombre)
                     If destino Is Nothing Then
                         Continue For
                     End If
-                    Dim des As New IO.FileStream(destino, IO.FileMode.Create)
+                    Dim salida As New IO.FileStream(destino, IO.FileMode.Create)
                     Try
-                        des.Write(doc, 0, doc.Length)
+                        salida.Write(contenido, 0, contenido.Length)
                     Catch ex As Exception
 
                     End Try
-                    des.Close()
+                    salida.Close()
                 Next
                 Return Nothing
             End If
             '---------
-            actual = serv.Buscar(co(0), co(1))
+            actual = serv.Buscar(comandosInicio(0), comandosInicio(1))
         End If
 
         Return actual
@@ -141,13 +140,13 @@ Public Class Form1
     '->
     Private Sub bg_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bg.DoWork
         Dim serv As New actsvc.actualizador
-        Dim arg As argus = e.Argument
-        Dim pq As actsvc.Paquete = serv.Descargar(arg.m)
+        Dim arg As ArgumentosDescarga = e.Argument
+        Dim paquete As actsvc.Paquete = serv.Descargar(arg.Manifiesto)
 
         CType(sender, BackgroundWorker).ReportProgress(50)
         ' Cancelar, pressed during the download, stops here, before anything is changed.
         If Cancelar Then Exit Sub
-        Dim p() As Process = Process.GetProcessesByName(pq.Manifiesto.Nombre)
+        Dim p() As Process = Process.GetProcessesByName(paquete.Manifiesto.Nombre)
         If p.Length > 0 Then
             For i As Integer = 0 To p.Length - 1
                 p(i).Kill()
@@ -156,40 +155,40 @@ Public Class Form1
         End If
         CType(sender, BackgroundWorker).ReportProgress(65)
         '---------------------
-        Dim pd As String = arg.comans(2) & "\" & arg.comans(1)
-        If Not IO.Directory.Exists(pd) Then
-            IO.Directory.CreateDirectory(pd)
+        Dim carpetaAnterior As String = arg.Comandos(2) & "\" & arg.Comandos(1)
+        If Not IO.Directory.Exists(carpetaAnterior) Then
+            IO.Directory.CreateDirectory(carpetaAnterior)
         End If
         '-----pasar anterior----
-        Dim dd As New IO.DirectoryInfo(arg.comans(2))
-        Dim lisd As IO.FileInfo() = dd.GetFiles("*.*", IO.SearchOption.TopDirectoryOnly)
-        For i As Integer = 0 To lisd.Length - 1
-            Dim arcd As IO.FileInfo = lisd(i)
-            Dim newp As String = pd & "\" & arcd.Name
-            If IO.File.Exists(newp) Then
-                IO.File.Delete(newp)
+        Dim carpeta As New IO.DirectoryInfo(arg.Comandos(2))
+        Dim archivos As IO.FileInfo() = carpeta.GetFiles("*.*", IO.SearchOption.TopDirectoryOnly)
+        For i As Integer = 0 To archivos.Length - 1
+            Dim archivo As IO.FileInfo = archivos(i)
+            Dim nuevaRuta As String = carpetaAnterior & "\" & archivo.Name
+            If IO.File.Exists(nuevaRuta) Then
+                IO.File.Delete(nuevaRuta)
             End If
-            arcd.MoveTo(newp)
+            archivo.MoveTo(nuevaRuta)
         Next
         CType(sender, BackgroundWorker).ReportProgress(80)
-        For Each file1 As actsvc.Archivo In pq.Archivos
-            If String.IsNullOrEmpty(file1.Nombre) Or String.IsNullOrEmpty(file1.Contenido) Then
+        For Each archivoNuevo As actsvc.Archivo In paquete.Archivos
+            If String.IsNullOrEmpty(archivoNuevo.Nombre) Or String.IsNullOrEmpty(archivoNuevo.Contenido) Then
                 Continue For
             End If
-            Dim doc As Byte() = Convert.FromBase64String(file1.Contenido)
-            Dim destino As String = rutaDestino(arg.comans(2), file1.Nombre)
+            Dim contenido As Byte() = Convert.FromBase64String(archivoNuevo.Contenido)
+            Dim destino As String = rutaDestino(arg.Comandos(2), archivoNuevo.Nombre)
             If destino Is Nothing Then
                 Continue For
             End If
-            Dim des As New IO.FileStream(destino, IO.FileMode.Create)
+            Dim salida As New IO.FileStream(destino, IO.FileMode.Create)
             Try
-                des.Write(doc, 0, doc.Length)
+                salida.Write(contenido, 0, contenido.Length)
             Catch ex As Exception
                 ' A file that could not be written ends the run as failed.
-                des.Close()
+                salida.Close()
                 Throw
             End Try
-            des.Close()
+            salida.Close()
         Next
         CType(sender, BackgroundWorker).ReportProgress(100)
     End Sub
