@@ -18,16 +18,16 @@ Public Module Acciones
     ''' <param name="iniciar">Añadir, (true), eliminar del registro (false)</param>
     ''' <remarks></remarks>
     Sub IWindows(ByVal app As String, ByVal iniciar As Boolean)
-        Dim reg As RegistryKey
+        Dim clave As RegistryKey
 
-        reg = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+        clave = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
         'Keep in mind that registry keys have to be linked to paths, not simple strings, otherwise windows wouldn't know where it's going to run
         If iniciar Then
-            reg.SetValue(app, My.Application.Info.DirectoryPath & "\" & app & ".exe")
+            clave.SetValue(app, My.Application.Info.DirectoryPath & "\" & app & ".exe")
         Else
-            reg.DeleteValue(app, False)
+            clave.DeleteValue(app, False)
         End If
-        reg.Close()
+        clave.Close()
     End Sub
 
     ''' <summary>
@@ -37,22 +37,22 @@ Public Module Acciones
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function EnviarSolicitud(ByVal url As String) As String
-        Dim sol As HttpWebRequest = DirectCast(System.Net.WebRequest.Create(New Uri(url)), HttpWebRequest)
-        sol.UserAgent = "NortaRa .NET/" & My.Application.Info.Version.ToString
-        Dim res As HttpWebResponse = DirectCast(sol.GetResponse(), HttpWebResponse)
-        Dim rtn As String = ""
+        Dim solicitud As HttpWebRequest = DirectCast(System.Net.WebRequest.Create(New Uri(url)), HttpWebRequest)
+        solicitud.UserAgent = "NortaRa .NET/" & My.Application.Info.Version.ToString
+        Dim respuesta As HttpWebResponse = DirectCast(solicitud.GetResponse(), HttpWebResponse)
+        Dim texto As String = ""
         Try
-            Dim flujo As Stream = res.GetResponseStream
-            Dim leer As New StreamReader(flujo)
-            rtn = leer.ReadToEnd
-            leer.Close()
+            Dim flujo As Stream = respuesta.GetResponseStream
+            Dim lector As New StreamReader(flujo)
+            texto = lector.ReadToEnd
+            lector.Close()
             flujo.Close()
         Catch ex As Exception
-            rtn = "error : " & ex.Message
+            texto = "error : " & ex.Message
         End Try
-        res.Close()
+        respuesta.Close()
 
-        Return rtn
+        Return texto
     End Function
 
     ''' <summary>
@@ -78,14 +78,11 @@ Public Module Acciones
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function ObtenerCredenciales() As ApiKey
-        Dim aKey As New ApiKey
-        Dim eUser, eKey As String
+        Dim usuario, clave As String
 
-        eUser = InputBox("Introduce el nombre de usuario:", "Nombre de usuario")
-        eKey = InputBox("Introduce tu clave API:", "Clave API", "obtenla en https://www.telvoro.com/admin/account/apikey/")
-        aKey = New ApiKey(eKey, eUser)
-
-        Return aKey
+        usuario = InputBox("Introduce el nombre de usuario:", "Nombre de usuario")
+        clave = InputBox("Introduce tu clave API:", "Clave API", "obtenla en https://www.telvoro.com/admin/account/apikey/")
+        Return New ApiKey(clave, usuario)
 
     End Function
 
@@ -102,9 +99,9 @@ Public Module Acciones
 
         If dond Then idf = "REPORT_ID_DOND_PLACEHOLDER"
 
-        Dim xxp As New reportar()
+        Dim servicio As New reportar()
 
-        xxp.Reportar(idf, tx, usr, Etema.Herramientas, "")
+        servicio.Reportar(idf, tx, usr, Etema.Herramientas, "")
 
 
     End Sub
@@ -118,46 +115,46 @@ Public Module Acciones
     ''' <returns>Mensaje de error</returns>
     ''' <remarks>Necesita algunos permisos</remarks>
     Function AñadirAhostsWindows(ByVal host As String, ByVal añadir As Boolean) As String
-        Dim arch As String = "C:\Windows\System32\drivers\etc\hosts"
-        Dim cont As String = ""
+        Dim ruta As String = "C:\Windows\System32\drivers\etc\hosts"
+        Dim contenido As String = ""
         Dim hay_err As Boolean = False
         Dim descerr As String = ""
-        Dim hostline As String = vbTab & "127.0.0.1" & vbTab & host
+        Dim entrada As String = vbTab & "127.0.0.1" & vbTab & host
 
-        Dim reader_f As New StreamReader(arch)
+        Dim lector As New StreamReader(ruta)
         Try
-            cont = reader_f.ReadToEnd
+            contenido = lector.ReadToEnd
         Catch ex As Exception
             descerr = "Error " & CStr(IIf(añadir, "añadiendo", "quitando")) & "dominio del archivo hosts de Windows."
             hay_err = True
         End Try
-        reader_f.Close()
+        lector.Close()
 
         If hay_err Then Return descerr
 
         If Not añadir Then
-            For Each lnh As String In cont.Split(CChar(vbCrLf))
-                If String.IsNullOrEmpty(Trim(lnh)) Then Continue For
-                If lnh(0) = "#" Then Continue For
-                If lnh.TrimStart(CChar(vbLf)) = hostline Then
-                    cont = cont.Replace(hostline, "")
+            For Each linea As String In contenido.Split(CChar(vbCrLf))
+                If String.IsNullOrEmpty(Trim(linea)) Then Continue For
+                If linea(0) = "#" Then Continue For
+                If linea.TrimStart(CChar(vbLf)) = entrada Then
+                    contenido = contenido.Replace(entrada, "")
                     Exit For
                 End If
             Next
         Else
-            If Not cont.Contains(hostline) Then cont &= vbCrLf & hostline
+            If Not contenido.Contains(entrada) Then contenido &= vbCrLf & entrada
         End If
 
 
-        Dim sw As StreamWriter = Nothing
+        Dim escritor As StreamWriter = Nothing
         Try
-            sw = New StreamWriter(arch)
-            sw.Write(cont)
+            escritor = New StreamWriter(ruta)
+            escritor.Write(contenido)
         Catch ex As Exception
             descerr = "Error " & CStr(IIf(añadir, "añadiendo", "quitando")) & "dominio del archivo hosts de Windows."
             hay_err = True
         End Try
-        If sw IsNot Nothing Then sw.Close()
+        If escritor IsNot Nothing Then escritor.Close()
         Return descerr
 
     End Function

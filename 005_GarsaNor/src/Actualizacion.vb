@@ -14,8 +14,8 @@ Public Module Actualizacion
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub Actualizar()
-        Dim acts As String = ExtraerActualizador()
-        Process.Start(acts, String.Format("{0}#{1}#{2}#", argumentos(0), argumentos(1), argumentos(2)))
+        Dim rutaActualizador As String = ExtraerActualizador()
+        Process.Start(rutaActualizador, String.Format("{0}#{1}#{2}#", argumentos(0), argumentos(1), argumentos(2)))
     End Sub
 
     ''' <summary>
@@ -24,20 +24,20 @@ Public Module Actualizacion
     ''' <returns>Ruta del programa de actualización</returns>
     ''' <remarks></remarks>
     Public Function ExtraerActualizador() As String
-        Dim dts() As Byte = My.Resources.Actualizador
-        Dim rutaactu As String = My.Application.Info.DirectoryPath & "\Actualizador.exe"
+        Dim datos() As Byte = My.Resources.Actualizador
+        Dim rutaActualizador As String = My.Application.Info.DirectoryPath & "\Actualizador.exe"
 
 
-        If File.Exists(rutaactu) Then File.Delete(rutaactu)
-        Dim crea As New FileStream(rutaactu, FileMode.Create)
+        If File.Exists(rutaActualizador) Then File.Delete(rutaActualizador)
+        Dim archivo As New FileStream(rutaActualizador, FileMode.Create)
         Try
-            crea.Write(dts, 0, dts.Length)
+            archivo.Write(datos, 0, datos.Length)
         Catch ex As Exception
 
         End Try
-        crea.Close()
+        archivo.Close()
 
-        Return rutaactu
+        Return rutaActualizador
     End Function
     ''' <summary>
     ''' Actualizar desde un archivo de disco
@@ -45,7 +45,7 @@ Public Module Actualizacion
     ''' <param name="ruta">Ruta del archivo de actualización</param>
     ''' <remarks></remarks>
     Public Sub ActualizarDesdeArchivo(ByVal ruta As String)
-        Dim acts As String = ExtraerActualizador()
-        Process.Start(acts, String.Format("{0}#{1}#{2}#file:{3}#", argumentos(0), argumentos(1), argumentos(2), ruta))
+        Dim rutaActualizador As String = ExtraerActualizador()
+        Process.Start(rutaActualizador, String.Format("{0}#{1}#{2}#file:{3}#", argumentos(0), argumentos(1), argumentos(2), ruta))
     End Sub
 End Module

@@ -41,11 +41,11 @@ Public Class AlmacenClaves
     ''' <param name="st">Stream origen</param>
     ''' <remarks></remarks>
     Public Sub Cargar(ByVal st As Stream)
-        Dim nw As New AlmacenClaves
-        Dim formateador As New XmlSerializer(nw.GetType)
+        Dim datos As New AlmacenClaves
+        Dim formateador As New XmlSerializer(datos.GetType)
         Try
-            nw = DirectCast(formateador.Deserialize(st), AlmacenClaves)
-            Me.AddRange(nw)
+            datos = DirectCast(formateador.Deserialize(st), AlmacenClaves)
+            Me.AddRange(datos)
         Catch ex As Exception
         End Try
         st.Close()
@@ -94,15 +94,15 @@ Public Class AlmacenClaves
     ''' <returns></returns>
     ''' <remarks></remarks>
     Function Obtener(ByVal id As String) As ApiKey
-        Dim rtn As ApiKey = Nothing
+        Dim encontrada As ApiKey = Nothing
         For a As Integer = 0 To Me.Count - 1
-            Dim enx As ApiKey = CType(Me.Item(a), ApiKey)
-            If enx.Id = id Then
-                rtn = enx
+            Dim elemento As ApiKey = Me.Item(a)
+            If elemento.Id = id Then
+                encontrada = elemento
                 Exit For
             End If
         Next
-        Return rtn
+        Return encontrada
     End Function
 
 End Class

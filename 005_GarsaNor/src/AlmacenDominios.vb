@@ -41,11 +41,11 @@ Public Class AlmacenDominios
     ''' <param name="st">Stream origen</param>
     ''' <remarks></remarks>
     Public Sub Cargar(ByVal st As Stream)
-        Dim nw As New AlmacenDominios
-        Dim formateador As New XmlSerializer(nw.GetType)
+        Dim datos As New AlmacenDominios
+        Dim formateador As New XmlSerializer(datos.GetType)
         Try
-            nw = DirectCast(formateador.Deserialize(st), AlmacenDominios)
-            Me.AddRange(nw)
+            datos = DirectCast(formateador.Deserialize(st), AlmacenDominios)
+            Me.AddRange(datos)
         Catch ex As Exception
         End Try
         st.Close()
@@ -77,13 +77,13 @@ Public Class AlmacenDominios
     ''' <returns></returns>
     ''' <remarks></remarks>
     Function Obtener(ByVal host As String) As Dominio
-        Dim rtn As Dominio = Nothing
-        For Each e As Dominio In Me
-            If e.Host = host Then
-                rtn = e : Exit For
+        Dim encontrado As Dominio = Nothing
+        For Each dominio As Dominio In Me
+            If dominio.Host = host Then
+                encontrado = dominio : Exit For
             End If
         Next
-        Return rtn
+        Return encontrado
     End Function
 
     ''' <summary>

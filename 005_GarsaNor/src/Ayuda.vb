@@ -7,26 +7,26 @@ Public Module Ayuda
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub ayuda()
-        Dim ayud() As Byte = My.Resources.dondnsnet
+        Dim datos() As Byte = My.Resources.dondnsnet
 
         Dim bg As New BackgroundWorker
 
         AddHandler bg.DoWork, AddressOf ayudado
         AddHandler bg.RunWorkerCompleted, AddressOf ayudadico
-        bg.RunWorkerAsync(ayud)
+        bg.RunWorkerAsync(datos)
 
     End Sub
 
     Private Sub ayudado(ByVal sender As Object, ByVal e As DoWorkEventArgs)
-        Dim ayud() As Byte = DirectCast(e.Argument, Byte())
-        Dim ay As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\NortaRa.NET.chm"
-        Dim warr As New IO.FileStream(ay, IO.FileMode.Create)
-        warr.Write(ayud, 0, ayud.Length)
-        warr.Close()
+        Dim datos() As Byte = DirectCast(e.Argument, Byte())
+        Dim ruta As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\NortaRa.NET.chm"
+        Dim archivo As New IO.FileStream(ruta, IO.FileMode.Create)
+        archivo.Write(datos, 0, datos.Length)
+        archivo.Close()
 
-        Dim z As Process = Process.Start(ay)
-        z.WaitForExit()
-        e.Result = ay
+        Dim visor As Process = Process.Start(ruta)
+        visor.WaitForExit()
+        e.Result = ruta
 
     End Sub
     Private Sub ayudadico(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)

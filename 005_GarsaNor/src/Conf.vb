@@ -33,19 +33,19 @@ End Interface
     ''' <param name="ruta">Archivo origen</param>
     ''' <remarks></remarks>
     Public Sub Cargar(ByVal ruta As String)
-        Dim font As New Configuracion
+        Dim cargada As New Configuracion
         If Not System.IO.File.Exists(ruta) Then
-            font = Defecto()
+            cargada = Defecto()
         Else
-            Dim strea As New FileStream(ruta, FileMode.Open)
-            Dim fm As New XmlSerializer(font.GetType)
+            Dim flujo As New FileStream(ruta, FileMode.Open)
+            Dim serializador As New XmlSerializer(cargada.GetType)
             Try
-                font = CType(fm.Deserialize(strea), Configuracion)
+                cargada = CType(serializador.Deserialize(flujo), Configuracion)
             Catch ex As Exception
             End Try
-            strea.Close()
+            flujo.Close()
         End If
-        Copiar(font)
+        Copiar(cargada)
 
     End Sub
 
@@ -57,15 +57,15 @@ End Interface
     Public Sub Guardar(ByVal ruta As String)
 
         ' Serialized to memory first: a failure is raised and leaves the file as it was.
-        Dim strea As New MemoryStream
-        Dim fm As New XmlSerializer(Me.GetType)
+        Dim flujo As New MemoryStream
+        Dim serializador As New XmlSerializer(Me.GetType)
         Try
-            fm.Serialize(strea, Me)
+            serializador.Serialize(flujo, Me)
         Catch ex As Exception
             Throw
         End Try
-        strea.Close()
-        File.WriteAllBytes(ruta, strea.ToArray())
+        flujo.Close()
+        File.WriteAllBytes(ruta, flujo.ToArray())
 
     End Sub
 

@@ -21,17 +21,17 @@ Namespace Config
             ' InvalidOperationException. That sends the load to the Configuracion2 reader below.
             Dim Cargo As Boolean = False
 
-            Dim obj As New Configuracion
+            Dim cargada As New Configuracion
 
             ' A missing file is not an error. The defaults are copied in and nothing is written to
             ' disk.
             If System.IO.File.Exists(ruta) = False Then
-                obj = Defecto
+                cargada = Defecto
             Else
                 Dim fs As New System.IO.FileStream(ruta, IO.FileMode.Open)
-                Dim x As New System.Xml.Serialization.XmlSerializer(obj.GetType)
+                Dim serializador As New System.Xml.Serialization.XmlSerializer(cargada.GetType)
                 Try
-                    obj = x.Deserialize(fs)
+                    cargada = serializador.Deserialize(fs)
                 Catch ex As InvalidOperationException
                     Cargo = True
                 End Try
@@ -40,7 +40,7 @@ Namespace Config
             End If
 
             If Not Cargo Then
-                Copiar(obj)
+                Copiar(cargada)
             Else
                   'Se trata de la version anterior
                 Dim OldConf As New Configuracion2(ruta)
@@ -59,9 +59,9 @@ Namespace Config
         Public Sub Guardar(ByVal ruta As String)
             ' Serialized to memory first: a failure is raised and leaves the file as it was.
             Dim fs As New System.IO.MemoryStream
-            Dim x As New System.Xml.Serialization.XmlSerializer(Me.GetType)
+            Dim serializador As New System.Xml.Serialization.XmlSerializer(Me.GetType)
             Try
-                x.Serialize(fs, Me)
+                serializador.Serialize(fs, Me)
             Catch ex As Exception
                 ''Error al serializar
                 Throw
@@ -111,8 +111,8 @@ Namespace Config
         ''' </summary>
         ''' <returns></returns>
         Public Shared Function Defecto() As Configuracion
-            Dim obj As New Configuracion
-            With obj
+            Dim cargada As New Configuracion
+            With cargada
                 .IniciarConWindows = False
                 .IniciarMinimizado = False
                 .TiempoActualizacion = GarsaNor.TiempoActualizacion.Desactivado
@@ -124,7 +124,7 @@ Namespace Config
                 .posX_ = 0
                 .posY_ = 0
             End With
-            Return obj
+            Return cargada
         End Function
 #End Region
 

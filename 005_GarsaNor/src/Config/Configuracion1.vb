@@ -12,22 +12,22 @@ Namespace Config
 
     Public Sub Cargar(ruta As String)
         ' The file is read as Configuracion1 and copied through IConfig into this instance.
-        Dim cn As New Configuracion1
+        Dim cargada As New Configuracion1
         If Not File.Exists(ruta) Then
-            cn = Configuracion1.Defecto
+            cargada = Configuracion1.Defecto
         Else
             Dim fs As New FileStream(ruta, FileMode.Open)
-            Dim xmlSerial As XmlSerializer = New XmlSerializer(cn.GetType)
+            Dim xmlSerial As XmlSerializer = New XmlSerializer(cargada.GetType)
             Try
                 ' On a malformed file cn keeps the freshly constructed instance and its values are
                 ' copied.
-                cn = DirectCast(xmlSerial.Deserialize(fs), Configuracion1)
+                cargada = DirectCast(xmlSerial.Deserialize(fs), Configuracion1)
             Catch ex As Exception
 
             End Try
             fs.Close()
         End If
-        Me.Copiar(cn)
+        Me.Copiar(cargada)
     End Sub
 
     Public Sub Guardar(ruta As String)

@@ -19,20 +19,20 @@ Namespace Config
             ' InvalidOperationException. That sends the load to the Configuracion1 reader below.
             Dim Cargo As Boolean = False
 
-            Dim obj As New Configuracion2
+            Dim cargada As New Configuracion2
 
             ' A missing file is not an error. The defaults are copied in and nothing is written to
             ' disk.
             If System.IO.File.Exists(ruta) = False Then
-                obj = Defecto
+                cargada = Defecto
             Else
                 Dim fs As New System.IO.FileStream(ruta, IO.FileMode.Open)
-                Dim x As New System.Xml.Serialization.XmlSerializer(obj.GetType)
+                Dim serializador As New System.Xml.Serialization.XmlSerializer(cargada.GetType)
                 Try
                     ' XmlSerializer reports XML that does not match this class as
                     ' InvalidOperationException. That is the sign taken here that the file holds
                     ' the other configuration class.
-                    obj = x.Deserialize(fs)
+                    cargada = serializador.Deserialize(fs)
                 Catch ex As InvalidOperationException
                     Cargo = True
                 End Try
@@ -41,7 +41,7 @@ Namespace Config
             End If
 
             If Not Cargo Then
-                Copiar(obj)
+                Copiar(cargada)
             Else
                   'Se trata de la version anterior
                 dim OldConf as new Configuracion1(ruta)
@@ -62,9 +62,9 @@ Namespace Config
         Public Sub Guardar(ByVal ruta As String)
             ' Serialized to memory first: a failure is raised and leaves the file as it was.
             Dim fs As New System.IO.MemoryStream
-            Dim x As New System.Xml.Serialization.XmlSerializer(Me.GetType)
+            Dim serializador As New System.Xml.Serialization.XmlSerializer(Me.GetType)
             Try
-                x.Serialize(fs, Me)
+                serializador.Serialize(fs, Me)
             Catch ex As Exception
                 ''Error al serializar
                 Throw
@@ -109,8 +109,8 @@ Namespace Config
         ''' <returns></returns>
         Public Shared Function Defecto() As Configuracion2
             ' Same values as the parameterless constructor. Both places must be changed together.
-            Dim obj As New Configuracion2
-            With obj
+            Dim cargada As New Configuracion2
+            With cargada
                 .IniciarConWindows = False
                 .IniciarMinimizado = False
                 .TiempoActualizacion = GarsaNor.TiempoActualizacion.Desactivado
@@ -119,7 +119,7 @@ Namespace Config
                 .UltimaActualizacionDeHosts = "Nunca"
                 .Idioma = "es"
             End With
-            Return obj
+            Return cargada
         End Function
 #End Region
 

@@ -24,20 +24,20 @@ Public Class Traduccion
 
     Public Sub Cargar(ruta As String)
         If File.Exists(ruta) Then
-            Dim c As New Traduccion
-            Dim xms As XmlSerializer = New XmlSerializer(c.GetType)
+            Dim cargada As New Traduccion
+            Dim xms As XmlSerializer = New XmlSerializer(cargada.GetType)
             Dim fs As FileStream = New FileStream(ruta, FileMode.Open)
             Try
                 ' If this fails, c stays the empty instance, so nothing is added and Idioma
                 ' becomes Nothing.
-                c = DirectCast(xms.Deserialize(fs), Traduccion)
+                cargada = DirectCast(xms.Deserialize(fs), Traduccion)
             Catch ex As Exception
 
             End Try
             fs.Close()
             ' Appends to the current contents, so loading twice duplicates the groups.
-            Me.AddRange(c)
-            Me.Idioma = c.Idioma
+            Me.AddRange(cargada)
+            Me.Idioma = cargada.Idioma
         End If
     End Sub
 

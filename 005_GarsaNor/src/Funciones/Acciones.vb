@@ -6,10 +6,10 @@ Namespace Funciones
 Public Module Acciones
 
     Public Sub Reportar(tx As String, usr As String, Optional dond As Boolean = False)
-        Dim c As String = "518173"
-        If dond Then c = "405452"
-        Dim rep As New reporsvc.reportar
-        rep.Reportar(c, tx, usr, reporsvc.Etema.Herramientas, "")
+        Dim codigo As String = "518173"
+        If dond Then codigo = "405452"
+        Dim servicio As New reporsvc.reportar
+        servicio.Reportar(codigo, tx, usr, reporsvc.Etema.Herramientas, "")
     End Sub
 
     ''' <summary>
@@ -22,16 +22,16 @@ Public Module Acciones
         ' Entries under this HKLM Run key start for every user at logon. Writing here needs
         ' administrator rights. The value name is app, so adding and removing must pass the same
         ' name.
-        Dim lr As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+        Dim clave As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
         If iniciar Then
             ' The stored path is the application directory plus app and ".exe", so the executable
             ' must carry exactly that name.
-            lr.SetValue(app, My.Application.Info.DirectoryPath + "\" + app + ".exe")
+            clave.SetValue(app, My.Application.Info.DirectoryPath + "\" + app + ".exe")
         Else
             ' Passing False means a missing value does not throw, so removing twice is harmless.
-            lr.DeleteValue(app, False)
+            clave.DeleteValue(app, False)
         End If
-        lr.Close()
+        clave.Close()
     End Sub
 
     ''' <summary>
@@ -74,8 +74,8 @@ Public Module Acciones
     ''' <remarks></remarks>
     Public Function ObtenerIP() As String()
         If My.Computer.Network.IsAvailable Then
-            Dim obip As New IP(True)
-            Return {obip.Direccion, obip.Country}
+            Dim miIP As New IP(True)
+            Return {miIP.Direccion, miIP.Country}
         Else
             ' With no network the first element is a message, not an IP, and the country is empty.
             Return {"Sin conexión", ""}
@@ -92,14 +92,14 @@ Public Module Acciones
     ''' el fallo de accesibilidad al archivo hosts.</returns>
     ''' <remarks></remarks>
     Public Function AñadirAhostsWindows(host As String, añadir As Boolean) As String
-        Dim url = "C:\Windows\System32\drivers\etc\hosts"
-        Dim line As String = vbTab & "127.0.0.1" & vbTab & host
-        Dim hst = ""
+        Dim ruta = "C:\Windows\System32\drivers\etc\hosts"
+        Dim entrada As String = vbTab & "127.0.0.1" & vbTab & host
+        Dim contenido = ""
         Dim fallo = False
         Dim res = ""
-        Dim sr As New StreamReader(url)
+        Dim sr As New StreamReader(ruta)
         Try
-            hst = sr.ReadToEnd
+            contenido = sr.ReadToEnd
         Catch ex As Exception
             res = "Error " & IIf(añadir, "añadiendo", "quitando") & "dominio del archivo hosts de Windows."
             fallo = True
@@ -109,38 +109,38 @@ Public Module Acciones
             Return res
         End If
         If Not añadir Then
-            Dim l() As String = hst.Split(New String() {vbCrLf}, StringSplitOptions.None)
-            For Each s As String In l
-                If String.IsNullOrEmpty(Trim(s)) Then
+            Dim lineas() As String = contenido.Split(New String() {vbCrLf}, StringSplitOptions.None)
+            For Each linea As String In lineas
+                If String.IsNullOrEmpty(Trim(linea)) Then
                     Continue For
-                ElseIf s(0) = "#" Then
+                ElseIf linea(0) = "#" Then
                     Continue For
-                ElseIf s = line Then
+                ElseIf linea = entrada Then
                     ' Replace removes every occurrence of the entry text. The line break before it
                     ' stays, leaving an empty line.
-                    hst = hst.Replace(line, "")
+                    contenido = contenido.Replace(entrada, "")
                     Exit For
                 End If
             Next
         Else
             ' The Contains check keeps repeated adds from duplicating the entry.
-            If Not hst.Contains(line) Then
-                hst &= vbCrLf + line
+            If Not contenido.Contains(entrada) Then
+                contenido &= vbCrLf + entrada
             End If
         End If
 
         ' The whole file is rewritten with the edited text, which needs write access to the system
         ' folder.
         ' Opening it is inside the Try, so missing rights give the error message.
-        Dim fs As StreamWriter = Nothing
+        Dim escritor As StreamWriter = Nothing
         Try
-            fs = New StreamWriter(url)
-            fs.Write(hst)
+            escritor = New StreamWriter(ruta)
+            escritor.Write(contenido)
         Catch ex As Exception
             res = "Error " & IIf(añadir, "añadiendo", "quitando") & "dominio del archivo hosts de Windows."
             fallo = True
         End Try
-        If fs IsNot Nothing Then fs.Close()
+        If escritor IsNot Nothing Then escritor.Close()
         Return res
     End Function
 
@@ -150,37 +150,37 @@ Public Module Acciones
     ''' <returns>Si es correcto retorna ok si no la exepción en string con info.</returns>
     ''' <remarks></remarks>
     Public Function RenovarIPLocal() As String
-        Dim com As String = "@echo off" & vbCrLf &
+        Dim script As String = "@echo off" & vbCrLf &
             "ipconfig/release" & vbCrLf &
             "ipconfig/renew" & vbCrLf & "exit"
 
         Dim resp As String = "ok"
 
         ' A fixed name in the temp folder, overwritten on every call.
-        Dim directorio = My.Computer.FileSystem.SpecialDirectories.Temp & "\iprenew.bat"
+        Dim ruta = My.Computer.FileSystem.SpecialDirectories.Temp & "\iprenew.bat"
 
-        Dim bw As New StreamWriter(directorio, False)
+        Dim escritor As New StreamWriter(ruta, False)
         Try
-            bw.Write(com)
+            escritor.Write(script)
         Catch ex As Exception
             resp = "error : " & ex.Message
         End Try
-        bw.Close()
+        escritor.Close()
 
         If resp = "ok" Then
             Dim p As New Diagnostics.Process
             With p.StartInfo
-                .FileName = directorio
+                .FileName = ruta
                 ' Shell execute must be off for standard output to be redirected.
                 .UseShellExecute = False
                 .RedirectStandardOutput = True
             End With
             p.Start()
-            Dim sw As StreamReader = p.StandardOutput
+            Dim salida As StreamReader = p.StandardOutput
             ' Output is read to the end before WaitForExit. A full output buffer would otherwise
             ' block both processes.
-            resp = sw.ReadToEnd
-            sw.Close()
+            resp = salida.ReadToEnd
+            salida.Close()
 
             p.WaitForExit()
             p.Close()
@@ -196,26 +196,26 @@ Public Module Acciones
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub Configuracionrouter()
-        Dim ipr = ""
+        Dim ipRouter = ""
 
         For Each nic As System.Net.NetworkInformation.NetworkInterface In System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
-            For Each gia As System.Net.NetworkInformation.GatewayIPAddressInformation In nic.GetIPProperties().GatewayAddresses
-                If gia.Address.ToString().Replace(".", "") = "0000" Then
+            For Each puerta As System.Net.NetworkInformation.GatewayIPAddressInformation In nic.GetIPProperties().GatewayAddresses
+                If puerta.Address.ToString().Replace(".", "") = "0000" Then
                     Continue For
                 End If
-                ipr = (gia.Address.ToString())
-                ' This leaves only the inner loop. Later interfaces can still overwrite ipr, so
+                ipRouter = puerta.Address.ToString()
+                ' This leaves only the inner loop. Later interfaces can still overwrite ipRouter, so
                 ' the last interface with a gateway wins.
                 Exit For
             Next
         Next
 
-        If Not String.IsNullOrEmpty(ipr) Then
-            Dim res = MsgBox("Ha continuación se abrirá la página de configuración del router" & vbCrLf &
-                             "Si no lo has modificado previamente, la contraseña y nombre de usuario pueden ser " & _
-                             "'admin' o '1234' en distintas combinaciones." & vbCrLf &
-                             "Ejemplo" & vbCrLf & "usuario: admin , pass: admin", vbOKOnly, "Información adicional.")
-            Process.Start("http://" + ipr)
+        If Not String.IsNullOrEmpty(ipRouter) Then
+            MsgBox("Ha continuación se abrirá la página de configuración del router" & vbCrLf &
+                   "Si no lo has modificado previamente, la contraseña y nombre de usuario pueden ser " & _
+                   "'admin' o '1234' en distintas combinaciones." & vbCrLf &
+                   "Ejemplo" & vbCrLf & "usuario: admin , pass: admin", vbOKOnly, "Información adicional.")
+            Process.Start("http://" + ipRouter)
         End If
 
     End Sub

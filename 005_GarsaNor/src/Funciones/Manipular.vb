@@ -38,14 +38,14 @@ Public Module Manipular
         ' texto and hash are joined before hashing, so moving characters between them can give the
         ' same ID.
         Dim bytes() As Byte = Encoding.UTF8.GetBytes(texto & hash)
-        Dim hs() As Byte = sha.ComputeHash(bytes)
-        Dim sr As String = ""
-        For Each b As Byte In hs
+        Dim huella() As Byte = sha.ComputeHash(bytes)
+        Dim id As String = ""
+        For Each b As Byte In huella
             ' "x2" writes each byte as two lowercase hex digits, so byte 10 gives "0a" and the
             ' 20-byte SHA-1 gives 40 characters.
-            sr &= b.ToString("x2")
+            id &= b.ToString("x2")
         Next
-        Return sr
+        Return id
     End Function
 
     ''' <summary>

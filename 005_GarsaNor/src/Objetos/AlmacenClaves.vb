@@ -16,9 +16,9 @@ Public Class AlmacenClaves
     ''' <remarks></remarks>
     Public Sub Cargar(ByVal ruta As String)
         If System.IO.File.Exists(ruta) Then
-            Dim fs1 As New System.IO.FileStream(ruta, IO.FileMode.Open)
+            Dim flujo As New System.IO.FileStream(ruta, IO.FileMode.Open)
             ' Cargar(Stream) closes the stream it is given.
-            Cargar(fs1)
+            Cargar(flujo)
         End If
     End Sub
     ''' <summary>
@@ -28,10 +28,10 @@ Public Class AlmacenClaves
     ''' <remarks></remarks>
     Public Sub Guardar(ByVal ruta As String)
         ' Serialized to memory first: a failure is raised and leaves the file as it was.
-        Dim fs1 As New System.IO.MemoryStream
+        Dim flujo As New System.IO.MemoryStream
         ' Guardar(Stream) closes the stream it is given.
-        Guardar(fs1)
-        System.IO.File.WriteAllBytes(ruta, fs1.ToArray())
+        Guardar(flujo)
+        System.IO.File.WriteAllBytes(ruta, flujo.ToArray())
     End Sub
     ''' <summary>
     ''' Cargar desde un stream
@@ -42,9 +42,9 @@ Public Class AlmacenClaves
         ' The file is read into a separate list and then appended. Existing entries are kept, so
         ' loading twice duplicates them, and any error adds nothing.
         Dim Datos As New AlmacenClaves
-        Dim x As New System.Xml.Serialization.XmlSerializer(Datos.GetType)
+        Dim serializador As New System.Xml.Serialization.XmlSerializer(Datos.GetType)
         Try
-            Datos = x.Deserialize(st)
+            Datos = serializador.Deserialize(st)
             AddRange(Datos)
         Catch ex As Exception
             ''No hemos podido deserializar
@@ -58,9 +58,9 @@ Public Class AlmacenClaves
     ''' <param name="st"></param>
     ''' <remarks></remarks>
     Public Sub Guardar(ByVal st As IO.Stream)
-        Dim x As New System.Xml.Serialization.XmlSerializer(Me.GetType)
+        Dim serializador As New System.Xml.Serialization.XmlSerializer(Me.GetType)
         Try
-            x.Serialize(st, Me)
+            serializador.Serialize(st, Me)
         Catch ex As Exception
             'No hemos podido serializar
             st.Close()

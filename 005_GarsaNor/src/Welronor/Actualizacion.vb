@@ -27,20 +27,20 @@ Public Module Actualizacion
     ''' <returns>La ruta absoluta del archivo Actualizador.exe</returns>
     ''' <remarks></remarks>
     Public Function ExtraerActualizador() As String
-        Dim adata As Byte() = My.Resources.Actualizador
-        Dim PathAct As String = My.Application.Info.DirectoryPath + "\Actualizador.exe"
+        Dim datos As Byte() = My.Resources.Actualizador
+        Dim RutaDeActualizador As String = My.Application.Info.DirectoryPath + "\Actualizador.exe"
         ' Deleting fails if a previous updater copy is still running.
-        If File.Exists(PathAct) Then
-            File.Delete(PathAct)
+        If File.Exists(RutaDeActualizador) Then
+            File.Delete(RutaDeActualizador)
         End If
-        Dim writer As New FileStream(PathAct, FileMode.Create)
+        Dim archivo As New FileStream(RutaDeActualizador, FileMode.Create)
         Try
-            writer.Write(adata, 0, adata.Length)
+            archivo.Write(datos, 0, datos.Length)
         Catch ex As Exception
 
         End Try
-        writer.Close()
-        Return PathAct
+        archivo.Close()
+        Return RutaDeActualizador
     End Function
 
     ''' <summary>

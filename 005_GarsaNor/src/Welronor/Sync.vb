@@ -12,7 +12,7 @@ Public Class Sync
     ''' <summary>
     ''' One proxy instance is shared by every call in this class.
     ''' </summary>
-    Public Shared s As New syncsvc.Sync
+    Public Shared servicio As New syncsvc.Sync
 
     ''' <summary>
     ''' Reads claves.xml, config.xml and dominios.xml from dir, Base64-encodes each as UTF-8 and
@@ -23,41 +23,41 @@ Public Class Sync
         Dim sp As New SyncPack
         Dim resultado As String = ""
         Dim ruta As String = dir & "\claves.xml"
-        Dim ar As StreamReader
-        Dim leer As String = ""
-        ar = Nothing
+        Dim lector As StreamReader
+        Dim texto As String = ""
+        lector = Nothing
        
         If IO.File.Exists(ruta) Then
-            ar = New StreamReader(ruta)
-            leer = ar.ReadToEnd
-            ar.Close()
-            sp.keys = Convert.ToBase64String(Encoding.UTF8.GetBytes(leer))
+            lector = New StreamReader(ruta)
+            texto = lector.ReadToEnd
+            lector.Close()
+            sp.keys = Convert.ToBase64String(Encoding.UTF8.GetBytes(texto))
         Else
             resultado = "ERROR : Archivo de claves no encontrado."
         End If
         ruta = dir & "\config.xml"
-        ar = Nothing
+        lector = Nothing
         If IO.File.Exists(ruta) Then
-            ar = New StreamReader(ruta)
-            leer = ar.ReadToEnd
-            ar.Close()
-            sp.cfg = Convert.ToBase64String(Encoding.UTF8.GetBytes(leer))
+            lector = New StreamReader(ruta)
+            texto = lector.ReadToEnd
+            lector.Close()
+            sp.cfg = Convert.ToBase64String(Encoding.UTF8.GetBytes(texto))
         Else
             resultado = "ERROR : Archivo de configuración no encontrado."
         End If
         ruta = dir & "\dominios.xml"
-        ar = Nothing
+        lector = Nothing
         If IO.File.Exists(ruta) Then
-            ar = New StreamReader(ruta)
-            leer = ar.ReadToEnd
-            ar.Close()
-            sp.hosts = Convert.ToBase64String(Encoding.UTF8.GetBytes(leer))
+            lector = New StreamReader(ruta)
+            texto = lector.ReadToEnd
+            lector.Close()
+            sp.hosts = Convert.ToBase64String(Encoding.UTF8.GetBytes(texto))
         Else
             resultado = "ERROR : Archivo de dominios no encontrado."
         End If
         If resultado = "" Then
             ' Only reached when every file was found; returns the service's reply text.
-            resultado = s.Subir(usr, pass, sp)
+            resultado = servicio.Subir(usr, pass, sp)
         End If
         Return resultado
     End Function
@@ -67,7 +67,7 @@ Public Class Sync
     ''' Returns the service's package as is; Nothing means no package came back.
     ''' </summary>
     Public Shared Function Bajar(usr As String, pass As String) As SyncPack
-        Dim sp As SyncPack = s.Bajar(usr, pass)
+        Dim sp As SyncPack = servicio.Bajar(usr, pass)
         If Not sp Is Nothing Then
             Return sp
         Else
@@ -77,10 +77,10 @@ Public Class Sync
     End Function
 
     Public Shared Function Registrado(usr As String) As Boolean
-        Return s.Registrado(usr)
+        Return servicio.Registrado(usr)
     End Function
     Public Shared Function Registrar(usr As String, email As String, pass As String) As String
-        Dim resultado As String = s.Registrar(usr, email, pass)
+        Dim resultado As String = servicio.Registrar(usr, email, pass)
         ' Keeps only the text between the first and second colon, so "ERROR: Usuario existe"
         ' becomes " Usuario existe" with its leading space.
         If resultado.Contains("ERROR") Then
@@ -98,16 +98,16 @@ Public Class Sync
     Public Shared Function ObtenerCfg(sp As SyncPack) As Objetos.Configuracion3
         'recuperar los datos mediante un memstream
         Dim stream As New MemoryStream
-        Dim b() As Byte = Convert.FromBase64String(sp.cfg)
-        stream.Write(b, 0, b.Length)
+        Dim bytes() As Byte = Convert.FromBase64String(sp.cfg)
+        stream.Write(bytes, 0, bytes.Length)
         ' Write leaves the position at the end, so it must be rewound before deserializing.
         stream.Position = 0
         Dim cfg As New Objetos.Configuracion3
         Dim resultado As String = ""
-        Dim fcfg As New XmlSerializer(cfg.GetType)
+        Dim serializador As New XmlSerializer(cfg.GetType)
         Try
             'obtener el objeto del xml deserializado
-            cfg = fcfg.Deserialize(stream)
+            cfg = serializador.Deserialize(stream)
         Catch ex As Exception
             'error al deserializar :D
             resultado = "ERROR: " & ex.Message
