@@ -27,13 +27,10 @@ Imports System.Net
     ''' </summary>
     Sub Obtener()
         Dim uri As String = "http://www.telvoro.com/myip/"
-        Dim resp As String
 
         Dim wc As New WebClient()
 
-        resp = wc.DownloadString(uri)
-
-        ip_ = resp
+        ip_ = wc.DownloadString(uri)
         country_ = "ES"
     End Sub
 

@@ -55,11 +55,11 @@ Imports System.Management.Automation
 
     Protected Overrides Sub ProcessRecord()
         ' The IP is resolved before the other checks, so the lookup runs even when a later
-        ' parameter is missing. Setting IP stores the value in dom.
-        If String.IsNullOrEmpty(IP) Then
-            IP = Funciones.Acciones.ObtenerIP()(0)
+        ' parameter is missing. Setting Ip stores the value in dom.
+        If String.IsNullOrEmpty(Ip) Then
+            Ip = Funciones.Acciones.ObtenerIP()(0)
         End If
-        Me.WriteObject("Dirección IP: " & IP)
+        Me.WriteObject("Dirección IP: " & Ip)
 
         ' Each missing value writes a non-terminating error and returns, so only the first missing
         ' one is reported and no update starts.
@@ -103,23 +103,23 @@ Imports System.Management.Automation
 
         Me.WriteObject("Comenzando operación..")
 
-        Dim hostname As New ActualizartHost(dom, api)
+        Dim actualizador As New ActualizartHost(dom, api)
 
         ' Attach the handler before ActualizarSync, or a result raised during that call is missed.
-        AddHandler hostname.Actualizado, AddressOf HostActualizado
+        AddHandler actualizador.Actualizado, AddressOf HostActualizado
 
-        hostname.ActualizarSync()
+        actualizador.ActualizarSync()
     End Sub
 
     Sub HostActualizado(ByVal host As String, ByVal ok As Boolean, ByVal mensaje As String)
         ' A failed update becomes a non-terminating error carrying mensaje; success is written as
         ' output.
         If Not ok Then
-            Dim wtf As New System.Management.Automation.ErrorRecord(New System.Exception(mensaje), _
+            Dim er As New System.Management.Automation.ErrorRecord(New System.Exception(mensaje), _
             "Exception", _
             ErrorCategory.NotSpecified, _
             Nothing)
-            Me.WriteError(wtf)
+            Me.WriteError(er)
         Else
             Me.WriteObject("Se ha actualizado correctamente el dominio " & host)
         End If

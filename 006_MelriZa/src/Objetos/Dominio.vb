@@ -26,7 +26,7 @@ Namespace Objetos
         Get
             ' Id is computed on every read from the host and this instance's hash code; it is not
             ' stored.
-            Return Funciones.Manipular.GenerarID(Host_, CStr(Me.GetHashCode))
+            Return Funciones.Manipular.GenerarID(host_, CStr(Me.GetHashCode))
         End Get
     End Property
 
