@@ -28,8 +28,8 @@ Partial Class Form1
     Friend WithEvents TiempoDeActualizaciónToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DesactivadoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Cada5MinutosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Cada10MinutosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CadaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Cada15MinutosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Cada30MinutosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Cada60MinutosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AlInicioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MinimizarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -72,8 +72,8 @@ Partial Class Form1
         Me.TiempoDeActualizaciónToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DesactivadoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Cada5MinutosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Cada10MinutosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.CadaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Cada15MinutosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Cada30MinutosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Cada60MinutosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AlInicioToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MinimizarToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -203,7 +203,7 @@ Partial Class Form1
         '
         'TiempoDeActualizaciónToolStripMenuItem
         '
-        Me.TiempoDeActualizaciónToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DesactivadoToolStripMenuItem, Me.Cada5MinutosToolStripMenuItem, Me.Cada10MinutosToolStripMenuItem, Me.CadaToolStripMenuItem, Me.Cada60MinutosToolStripMenuItem})
+        Me.TiempoDeActualizaciónToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DesactivadoToolStripMenuItem, Me.Cada5MinutosToolStripMenuItem, Me.Cada15MinutosToolStripMenuItem, Me.Cada30MinutosToolStripMenuItem, Me.Cada60MinutosToolStripMenuItem})
         Me.TiempoDeActualizaciónToolStripMenuItem.Name = "TiempoDeActualizaciónToolStripMenuItem"
         Me.TiempoDeActualizaciónToolStripMenuItem.Size = New System.Drawing.Size(217, 22)
         Me.TiempoDeActualizaciónToolStripMenuItem.Text = "Actualización automática"
@@ -222,19 +222,19 @@ Partial Class Form1
         Me.Cada5MinutosToolStripMenuItem.Tag = "5"
         Me.Cada5MinutosToolStripMenuItem.Text = "Cada 5 minutos"
         '
-        'Cada10MinutosToolStripMenuItem
+        'Cada15MinutosToolStripMenuItem
         '
-        Me.Cada10MinutosToolStripMenuItem.Name = "Cada10MinutosToolStripMenuItem"
-        Me.Cada10MinutosToolStripMenuItem.Size = New System.Drawing.Size(172, 22)
-        Me.Cada10MinutosToolStripMenuItem.Tag = "15"
-        Me.Cada10MinutosToolStripMenuItem.Text = "Cada 15 minutos"
+        Me.Cada15MinutosToolStripMenuItem.Name = "Cada15MinutosToolStripMenuItem"
+        Me.Cada15MinutosToolStripMenuItem.Size = New System.Drawing.Size(172, 22)
+        Me.Cada15MinutosToolStripMenuItem.Tag = "15"
+        Me.Cada15MinutosToolStripMenuItem.Text = "Cada 15 minutos"
         '
-        'CadaToolStripMenuItem
+        'Cada30MinutosToolStripMenuItem
         '
-        Me.CadaToolStripMenuItem.Name = "CadaToolStripMenuItem"
-        Me.CadaToolStripMenuItem.Size = New System.Drawing.Size(172, 22)
-        Me.CadaToolStripMenuItem.Tag = "30"
-        Me.CadaToolStripMenuItem.Text = "Cada 30 minutos"
+        Me.Cada30MinutosToolStripMenuItem.Name = "Cada30MinutosToolStripMenuItem"
+        Me.Cada30MinutosToolStripMenuItem.Size = New System.Drawing.Size(172, 22)
+        Me.Cada30MinutosToolStripMenuItem.Tag = "30"
+        Me.Cada30MinutosToolStripMenuItem.Text = "Cada 30 minutos"
         '
         'Cada60MinutosToolStripMenuItem
         '

@@ -15,8 +15,7 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' The interval items act as a radio group. The number passed is the item's Tag, not the number
-    ''' in its name: Cada10MinutosToolStripMenuItem carries Tag "15", so clicking it passes 15.
+    ''' The interval items act as a radio group. The number passed is the item's Tag, in minutes.
     ''' </summary>
     Private Sub TiempoDeActualizaciónToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles TiempoDeActualizaciónToolStripMenuItem.DropDownItemClicked
         Dim marcado As ToolStripMenuItem = Nothing
@@ -219,8 +218,8 @@ Public Class Form1
             Me.IniciarConWindowsToolStripMenuItem.Text = .Obtener("IniciarConWindowsToolStripMenuItem", idioma)
             Me.DesactivadoToolStripMenuItem.Text = .Obtener("DesactivadoToolStripMenuItem", idioma)
             Me.Cada5MinutosToolStripMenuItem.Text = .Obtener("Cada5MinutosToolStripMenuItem", idioma)
-            Me.Cada10MinutosToolStripMenuItem.Text = .Obtener("Cada10MinutosToolStripMenuItem", idioma)
-            Me.CadaToolStripMenuItem.Text = .Obtener("CadaToolStripMenuItem", idioma)
+            Me.Cada15MinutosToolStripMenuItem.Text = .Obtener("Cada10MinutosToolStripMenuItem", idioma)
+            Me.Cada30MinutosToolStripMenuItem.Text = .Obtener("CadaToolStripMenuItem", idioma)
             Me.Cada60MinutosToolStripMenuItem.Text = .Obtener("Cada60MinutosToolStripMenuItem", idioma)
             Me.DatosToolStripMenuItem.Text = .Obtener("DatosToolStripMenuItem", idioma)
             Me.ClavesAPIToolStripMenuItem.Text = .Obtener("ClavesAPIToolStripMenuItem", idioma)
@@ -327,32 +326,32 @@ Public Class Form1
                 Case 0
                     DesactivadoToolStripMenuItem.Checked = True
                     Cada5MinutosToolStripMenuItem.Checked = False
-                    Cada10MinutosToolStripMenuItem.Checked = False
-                    CadaToolStripMenuItem.Checked = False
+                    Cada15MinutosToolStripMenuItem.Checked = False
+                    Cada30MinutosToolStripMenuItem.Checked = False
                     Cada60MinutosToolStripMenuItem.Checked = False
                 Case 5
                     DesactivadoToolStripMenuItem.Checked = False
                     Cada5MinutosToolStripMenuItem.Checked = True
-                    Cada10MinutosToolStripMenuItem.Checked = False
-                    CadaToolStripMenuItem.Checked = False
+                    Cada15MinutosToolStripMenuItem.Checked = False
+                    Cada30MinutosToolStripMenuItem.Checked = False
                     Cada60MinutosToolStripMenuItem.Checked = False
                 Case 15
                     DesactivadoToolStripMenuItem.Checked = False
                     Cada5MinutosToolStripMenuItem.Checked = False
-                    Cada10MinutosToolStripMenuItem.Checked = True
-                    CadaToolStripMenuItem.Checked = False
+                    Cada15MinutosToolStripMenuItem.Checked = True
+                    Cada30MinutosToolStripMenuItem.Checked = False
                     Cada60MinutosToolStripMenuItem.Checked = False
                 Case 30
                     DesactivadoToolStripMenuItem.Checked = False
                     Cada5MinutosToolStripMenuItem.Checked = False
-                    Cada10MinutosToolStripMenuItem.Checked = False
-                    CadaToolStripMenuItem.Checked = True
+                    Cada15MinutosToolStripMenuItem.Checked = False
+                    Cada30MinutosToolStripMenuItem.Checked = True
                     Cada60MinutosToolStripMenuItem.Checked = False
                 Case 60
                     DesactivadoToolStripMenuItem.Checked = False
                     Cada5MinutosToolStripMenuItem.Checked = False
-                    Cada10MinutosToolStripMenuItem.Checked = False
-                    CadaToolStripMenuItem.Checked = False
+                    Cada15MinutosToolStripMenuItem.Checked = False
+                    Cada30MinutosToolStripMenuItem.Checked = False
                     Cada60MinutosToolStripMenuItem.Checked = True
             End Select
             ' Setting Checked in code does not raise DropDownItemClicked, so nothing is saved here
