@@ -183,9 +183,9 @@ Public Class Form1
         AddHandler SalirToolStripMenuItem.Click, AddressOf Salir
         AddHandler nfi.DoubleClick, AddressOf Maximizar
         AddHandler lb_miip.Click, AddressOf CopiarIP
-        AddHandler IniciarConWindowsToolStripMenuItem.Click, AddressOf Iniciarcwin
-        AddHandler IniciarMinimizadoToolStripMenuItem.Click, AddressOf iniciarmin
-        AddHandler ActualizarAlIniciarToolStripMenuItem.Click, AddressOf iniciaract
+        AddHandler IniciarConWindowsToolStripMenuItem.Click, AddressOf CambiarIniciarConWindows
+        AddHandler IniciarMinimizadoToolStripMenuItem.Click, AddressOf CambiarIniciarMinimizado
+        AddHandler ActualizarAlIniciarToolStripMenuItem.Click, AddressOf CambiarActualizarAlIniciar
         AddHandler PictureBox1.Click, AddressOf visitar
         AddHandler DocumentaciónToolStripMenuItem.Click, AddressOf Ayudar
         If My.Settings.IniciarMinimizado = True Then
@@ -236,16 +236,16 @@ Public Class Form1
     Public Sub CopiarIP()
         Clipboard.SetText(lb_miip.Text)
     End Sub
-    Public Sub Iniciarcwin()
+    Public Sub CambiarIniciarConWindows()
         My.Settings.IniciarConWindows = IniciarConWindowsToolStripMenuItem.Checked
         Acciones.IWindows(My.Settings.IniciarConWindows)
         My.Settings.Save()
     End Sub
-    Public Sub iniciarmin()
+    Public Sub CambiarIniciarMinimizado()
         My.Settings.IniciarMinimizado = IniciarMinimizadoToolStripMenuItem.Checked
         My.Settings.Save()
     End Sub
-    Public Sub iniciaract()
+    Public Sub CambiarActualizarAlIniciar()
         My.Settings.ActualizarAlIniciar = ActualizarAlIniciarToolStripMenuItem.Checked
         My.Settings.Save()
     End Sub

@@ -19,27 +19,27 @@ Public Module Acciones
     ''' Por ejemplo, para extraer el texto alineado a la izquierda se puede emplear el siguiente código:
     ''' <example>Entre("&lt;p align='left'&gt;Texto de prueba a extraer&lt;/p&gt; ","&lt;p align='left'&gt;","&lt;/p&gt;")</example></remarks>
     Public Function Entre(ByVal texto As String, ByVal inicio As String, ByVal fin As String, Optional ByVal posicion As Integer = 0) As String
-        Dim i As Integer = inicio.Length
-        Dim w As Integer
-        Dim h As Integer
-        Dim r As String = ""
-        h = texto.IndexOf(inicio, posicion)
-        If h <> -1 Then
+        Dim tamanio As Integer = inicio.Length
+        Dim pf As Integer
+        Dim pi As Integer
+        Dim cadena As String = ""
+        pi = texto.IndexOf(inicio, posicion)
+        If pi <> -1 Then
             ' The search for fin starts after the whole of inicio, so fin can never overlap
             ' inicio.
-            w = texto.IndexOf(fin, h + i)
+            pf = texto.IndexOf(fin, pi + tamanio)
         Else
-            w = -1
+            pf = -1
         End If
         ' An empty string is returned when either text is missing, and also when fin directly
         ' follows inicio.
-        If h <> -1 AndAlso w <> -1 Then
+        If pi <> -1 AndAlso pf <> -1 Then
             ' The result starts right after inicio and stops before fin. For example, with
-            ' "<p>Hola</p>", "<p>" and "</p>", h is 0, i is 3 and w is 7, so Substring(3, 4)
-            ' returns "Hola".
-            r = texto.Substring(h + i, w - (h + i))
+            ' "<p>Hola</p>", "<p>" and "</p>", pi is 0, tamanio is 3 and pf is 7, so
+            ' Substring(3, 4) returns "Hola".
+            cadena = texto.Substring(pi + tamanio, pf - (pi + tamanio))
         End If
-        Return r
+        Return cadena
     End Function
 
     ''' <summary>
