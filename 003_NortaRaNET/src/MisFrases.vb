@@ -15,8 +15,8 @@ Public Class MisFrases
         Dim _traduccion As New Cultura.Traduccion
         ' This list must hold the same groups as Traduccion, in the same order. A group left out
         ' of either would be missing from the blank copy or from the running translation.
-        Dim pla() As Cultura.Frases = {MisFrases.Form1, MisFrases.icono, MisFrases.frmrep, MisFrases.frmdom, MisFrases.frmadd, MisFrases.frmclaves}
-        For Each fr As Cultura.Frases In pla
+        Dim grupos() As Cultura.Frases = {MisFrases.Form1, MisFrases.icono, MisFrases.frmrep, MisFrases.frmdom, MisFrases.frmadd, MisFrases.frmclaves}
+        For Each fr As Cultura.Frases In grupos
             ' Each call to Form1, icono and the other group functions builds new Frase objects.
             ' Blanking them here leaves the texts that Traduccion returns untouched.
             For Each _frase As Cultura.Frase In fr
