@@ -13,18 +13,18 @@ Public Module Manipular
     ''' <returns></returns>
     ''' <remarks>Para guardar los datos más tarde, acepta caracteres UTF8!!!</remarks>
     Public Function Ncriptacion(ByVal texto As String, ByVal enc As Boolean) As String
-        Dim tor As String = ""
+        Dim resultado As String = ""
 
         Try
             If enc Then
-                tor = Convert.ToBase64String(Encoding.UTF8.GetBytes(texto))
+                resultado = Convert.ToBase64String(Encoding.UTF8.GetBytes(texto))
             Else
-                tor = Encoding.UTF8.GetString(Convert.FromBase64String(texto))
+                resultado = Encoding.UTF8.GetString(Convert.FromBase64String(texto))
             End If
         Catch ex As Exception
-            tor = texto
+            resultado = texto
         End Try
-        Return tor
+        Return resultado
 
     End Function
 
@@ -40,11 +40,11 @@ Public Module Manipular
         Dim Hash_sha1 As New SHA1CryptoServiceProvider
         Dim ByteSourceText As Byte() = Encoding.UTF8.GetBytes(texto & hash)
         Dim ByteHash As Byte() = Hash_sha1.ComputeHash(ByteSourceText)
-        Dim dev As String = ""
+        Dim id As String = ""
         For Each actual As Byte In ByteHash
-            dev &= actual.ToString("x2")
+            id &= actual.ToString("x2")
         Next
-        Return dev
+        Return id
     End Function
 
     ''' <summary>
@@ -69,20 +69,20 @@ Public Module Manipular
     ''' <remarks></remarks>
     Public Function Entre(ByVal texto As String, ByVal inicio As String, ByVal fin As String, Optional ByVal posicion As Integer = 0) As String
         Dim tamano As Integer = inicio.Length, posi, posf As Integer
-        Dim rtn As String = ""
+        Dim cadena As String = ""
 
         posi = texto.IndexOf(inicio, posicion)
         If posi <> -1 Then posf = texto.IndexOf(fin, posi + tamano)
 
-        Dim too As Boolean
+        Dim encontrado As Boolean
         If posi = -1 OrElse posf = -1 Then
-            too = False
+            encontrado = False
         Else
-            too = True
+            encontrado = True
         End If
-        If too Then rtn = texto.Substring(posi + tamano, posf - (posi + tamano))
+        If encontrado Then cadena = texto.Substring(posi + tamano, posf - (posi + tamano))
 
-        Return rtn
+        Return cadena
 
     End Function
 

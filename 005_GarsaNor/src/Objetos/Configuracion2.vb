@@ -26,7 +26,7 @@ Public Class Configuracion2
     Public Sub Cargar(ByVal ruta As String)
         ' Set when the file is not a Configuracion2 document, for example a version 1 file whose
         ' root element differs.
-        Dim Error1 As Boolean = False
+        Dim Fallo As Boolean = False
         Dim CfgLocal As New Configuracion2
         If Not IO.File.Exists(ruta) Then CfgLocal = Defecto : GoTo copiar2
         Dim FSConfig As New IO.FileStream(ruta, FileMode.Open)
@@ -35,14 +35,14 @@ Public Class Configuracion2
         ' Only InvalidOperationException triggers the upgrade; other exceptions propagate.
         Try : CfgLocal = Serializador.Deserialize(FSConfig)
         Catch ex As InvalidOperationException
-            Error1 = True
+            Fallo = True
         End Try
         'FIN DEL MODELADO OBJETO/XML
         FSConfig.Close()
 copiar2:
         ' The stream is closed by now, so the fallback below can reopen the file and Guardar can
         ' recreate it.
-        If Error1 = False Then
+        If Fallo = False Then
             Copiar(CfgLocal)
         Else
             ' Upgrade path: read the file as version 1, set the language, and write it back as

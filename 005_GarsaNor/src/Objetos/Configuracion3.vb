@@ -33,7 +33,7 @@ Public Class Configuracion3
     ''' <param name="ruta">ruta del fichero a cargar</param>
     Public Sub Cargar(ByVal ruta As String)
         ' Set when the file is not a Configuracion3 document, such as an older version.
-        Dim Error1 As Boolean = False
+        Dim Fallo As Boolean = False
         Dim CfgLocal As New Configuracion3
         If Not IO.File.Exists(ruta) Then CfgLocal = Configuracion3.Defecto : GoTo copiar2
         Dim FSConfig As New IO.FileStream(ruta, FileMode.Open)
@@ -41,13 +41,13 @@ Public Class Configuracion3
         Dim Serializador As New XmlSerializer(CfgLocal.GetType)
         Try : CfgLocal = Serializador.Deserialize(FSConfig)
         Catch ex As InvalidOperationException
-            Error1 = True
+            Fallo = True
         End Try
         'FIN DEL MODELADO OBJETO/XML
         FSConfig.Close()
 copiar2:
         ' The stream is closed by now, so the fallback can reopen and recreate the file.
-        If Error1 = False Then
+        If Fallo = False Then
             Copiar(CfgLocal)
         Else
             ' Chained upgrade: Configuracion2(ruta) may itself rewrite a version 1 file as version
