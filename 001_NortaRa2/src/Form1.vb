@@ -284,14 +284,15 @@ Public Class Form1
         ' Only 5, 15, 30 and 60 are valid intervals. Any other Tag, such as the "No" item's "0",
         ' stores 0 and stops automatic refresh.
         Select Case minutos
-            Case 5, 15, 30, 60
+            Case GarsaNor.TiempoActualizacion.Minimo, GarsaNor.TiempoActualizacion.Poco, _
+                 GarsaNor.TiempoActualizacion.Medio, GarsaNor.TiempoActualizacion.Maximo
                 My.Settings.TiempoActualizacion = minutos
                 My.Settings.Save()
                 If Detenido = True Then
                     Reanudar()
                 End If
             Case Else
-                My.Settings.TiempoActualizacion = 0
+                My.Settings.TiempoActualizacion = GarsaNor.TiempoActualizacion.Desactivado
                 My.Settings.Save()
                 Detener()
         End Select
