@@ -323,31 +323,31 @@ Public Class Form1
             ' Only 0, 5, 15, 30 and 60 match the item Tags; any other stored value leaves every
             ' interval item unchecked.
             Select Case .TiempoActualizacion
-                Case 0
+                Case TiempoActualizacion.Desactivado
                     DesactivadoToolStripMenuItem.Checked = True
                     Cada5MinutosToolStripMenuItem.Checked = False
                     Cada15MinutosToolStripMenuItem.Checked = False
                     Cada30MinutosToolStripMenuItem.Checked = False
                     Cada60MinutosToolStripMenuItem.Checked = False
-                Case 5
+                Case TiempoActualizacion.Minimo
                     DesactivadoToolStripMenuItem.Checked = False
                     Cada5MinutosToolStripMenuItem.Checked = True
                     Cada15MinutosToolStripMenuItem.Checked = False
                     Cada30MinutosToolStripMenuItem.Checked = False
                     Cada60MinutosToolStripMenuItem.Checked = False
-                Case 15
+                Case TiempoActualizacion.Poco
                     DesactivadoToolStripMenuItem.Checked = False
                     Cada5MinutosToolStripMenuItem.Checked = False
                     Cada15MinutosToolStripMenuItem.Checked = True
                     Cada30MinutosToolStripMenuItem.Checked = False
                     Cada60MinutosToolStripMenuItem.Checked = False
-                Case 30
+                Case TiempoActualizacion.Medio
                     DesactivadoToolStripMenuItem.Checked = False
                     Cada5MinutosToolStripMenuItem.Checked = False
                     Cada15MinutosToolStripMenuItem.Checked = False
                     Cada30MinutosToolStripMenuItem.Checked = True
                     Cada60MinutosToolStripMenuItem.Checked = False
-                Case 60
+                Case TiempoActualizacion.Maximo
                     DesactivadoToolStripMenuItem.Checked = False
                     Cada5MinutosToolStripMenuItem.Checked = False
                     Cada15MinutosToolStripMenuItem.Checked = False

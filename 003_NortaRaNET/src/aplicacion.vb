@@ -375,10 +375,11 @@ Module aplicacion
             End If
 
             ' Only 0, 5, 15, 30 and 60 minutes are stored. Any other value is stored as 0.
-            If tm = 0 OrElse tm = 5 OrElse tm = 15 OrElse tm = 30 OrElse tm = 60 Then
+            If tm = TiempoActualizacion.Desactivado OrElse tm = TiempoActualizacion.Minimo OrElse tm = TiempoActualizacion.Poco _
+                OrElse tm = TiempoActualizacion.Medio OrElse tm = TiempoActualizacion.Maximo Then
                 .cfg.TiempoActualizacion = tm
             Else
-                .cfg.TiempoActualizacion = 0
+                .cfg.TiempoActualizacion = TiempoActualizacion.Desactivado
             End If
             GuardarConfig()
 
