@@ -94,7 +94,7 @@ End Interface
         With conf
             .IniciarConWindows = False
             .IniciarMinimizado = False
-            .TiempoActualizacion = 0
+            .TiempoActualizacion = GarsaNor.TiempoActualizacion.Desactivado
             .ActualizarAlIniciar = False
         End With
         Return conf

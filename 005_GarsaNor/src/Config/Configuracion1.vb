@@ -63,7 +63,7 @@ Namespace Config
         With c
             .IniciarConWindows = False
             .IniciarMinimizado = False
-            .TiempoActualizacion = 0
+            .TiempoActualizacion = GarsaNor.TiempoActualizacion.Desactivado
             .ActualizarAlIniciar = False
         End With
         Return c
