@@ -46,7 +46,7 @@ Namespace Config
 
     Public Sub Copiar(c As IConfig) Implements IConfig.Copiar
         ' Copies all five settings. Version is not copied and always stays "1".
-        With DirectCast(c, IConfig)
+        With c
             Me.TiempoActualizacion = .TiempoActualizacion
             Me.IniciarConWindows = .IniciarConWindows
             Me.IniciarMinimizado = .IniciarMinimizado
