@@ -78,9 +78,9 @@ Public Class AlmacenDominios
     ''' <remarks></remarks>
     Function Obtener(ByVal host As String) As Dominio
         Dim encontrado As Dominio = Nothing
-        For Each dominio As Dominio In Me
-            If dominio.Host = host Then
-                encontrado = dominio : Exit For
+        For Each elemento As Dominio In Me
+            If elemento.Host = host Then
+                encontrado = elemento : Exit For
             End If
         Next
         Return encontrado

@@ -91,19 +91,19 @@ Public Class AlmacenClaves
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function Obtener(ByVal id As String) As ApiKey
-        Dim ApiKey As ApiKey = Nothing
+        Dim encontrada As ApiKey = Nothing
         Dim Elemento As ApiKey
 
         ' The first key with a matching Id is returned, or Nothing if there is none.
         For i = 0 To Count - 1
             Elemento = Item(i)
             If Elemento.Id = id Then
-                ApiKey = Elemento
+                encontrada = Elemento
                 Exit For
             End If
         Next
 
-        Return ApiKey
+        Return encontrada
     End Function
 
 End Class

@@ -78,9 +78,9 @@ Public Class AlmacenDominios
     Public Function Obtener(ByVal host As String) As Dominio
         Dim encontrado As Dominio = Nothing
         ' The first domain with an equal Host is returned, or Nothing if there is none.
-        For Each dominio As Dominio In Me
-            If dominio.Host = host Then
-                encontrado = dominio
+        For Each elemento As Dominio In Me
+            If elemento.Host = host Then
+                encontrado = elemento
                 Exit For
             End If
         Next
